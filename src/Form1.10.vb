@@ -4,9 +4,6 @@ Partial Public Class Form1
 
     Dim n As DateTime
     Dim s As DateTime
-    Private Declare Function DapiIsVZThere Lib "vzdapi.dll" () As Boolean
-    Private Declare Function DapiGetText Lib "vzdapi.dll" (ByVal Buffer As String, ByVal length As Integer, ByVal Timeout As Integer) As String
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
 #End Region
 
     ''' <summary>

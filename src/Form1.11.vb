@@ -6,7 +6,6 @@ Partial Public Class Form1
     Private t As DateTime
     Private ao As DateTime
     Private ap As DateTime
-    Private Declare Ansi Function DapiSpeak Lib "vzdapi.dll" (ByRef txt As String, ByVal Timeout As Integer) As Boolean
 
     Private Sub Button_Recover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Recover.Click
         Dim val As Integer

@@ -2,12 +2,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "CON Speech Voice"
-    ''' <summary>
-    ''' Declare without Ansi or Unicode marshals these String arguments as ANSI. Callers ignore the
-    ''' Boolean result.
-    ''' </summary>
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
-    Private Declare Function DapiESP Lib "vzdapi.dll" (ByVal Avatar As String, ByVal txt As String, ByVal Timeout As Integer) As Boolean
 #End Region
 
 
