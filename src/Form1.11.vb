@@ -26,6 +26,7 @@ Partial Public Class Form1
                 End If
 
                 RTB_FileTemp.LoadFile(recoverpath + "\RouletteHost.hbu", RichTextBoxStreamType.PlainText)   'Load backup file
+                RTB_FileTemp.AppendText(vbLf)
                 ListView1.Items.Clear()   'Clear Listview
                 'Reload Avies
                 i = 1 : val = InStr(RTB_FileTemp.Text, " *** END OF LISTVIEW *** " & vbLf)

@@ -47,6 +47,7 @@ Partial Public Class Form1
     End Function
     Private Function LoadSetting(ByVal filename As String)
         RTB_FileTemp.LoadFile(filename, RichTextBoxStreamType.PlainText)
+        RTB_FileTemp.AppendText(vbLf)
         Dim startPos As Integer = InStr(RTB_FileTemp.Text, "Plain Min = ")
         ' InStr is 1-based and returns 0 when the label is missing, so every label must be in the
         ' file with a line feed after it or this search fails.

@@ -449,6 +449,7 @@ Partial Public Class Form1
         Me.RTB_Points.Size = New System.Drawing.Size(72, 64)
         Me.RTB_Points.TabIndex = 8
         Me.RTB_Points.Text = ""
+        Me.RTB_Points.WordWrap = False
         '
         'Label2
         '
@@ -1240,6 +1241,7 @@ Partial Public Class Form1
         Me.RTB_FileTemp.Size = New System.Drawing.Size(56, 24)
         Me.RTB_FileTemp.TabIndex = 72
         Me.RTB_FileTemp.Text = ""
+        Me.RTB_FileTemp.WordWrap = False
         '
         'GB_TokenMode
         '

@@ -115,6 +115,7 @@ Partial Public Class Form1
         If filename <> "" Then ' file selected
 
             RTB_Points.LoadFile(filename, RichTextBoxStreamType.PlainText)
+            RTB_Points.AppendText(vbLf)
 
             Dim startpos As Integer
             Dim endpos As Integer
