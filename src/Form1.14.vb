@@ -399,7 +399,7 @@ Partial Public Class Form1
                             TimeDelay = ProcessingSpeach.Subtract(StartOfSpeak)
                         End While
                         ReDim winningbets(20)
-                        somebets = WinningBets(LastWinningNumber)
+                        somebets = Me.WinningBets(LastWinningNumber)
                         ' Put Winning bet in the right location in bet array
                         i = 0
                         ' The loop variable also steps by one inside the body, so each pass takes
