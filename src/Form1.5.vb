@@ -1414,7 +1414,7 @@ Partial Public Class Form1
         '
         'Button_CheckBets
         '
-        Me.Button_CheckBets.ContextMenu = Me.CheckBetsBypass
+        Me.Button_CheckBets.ContextMenu = Me.CM_Settings
         Me.Button_CheckBets.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_CheckBets.Location = New System.Drawing.Point(136, 176)
         Me.Button_CheckBets.Name = "Button_CheckBets"
