@@ -15,6 +15,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub LeavingTheSettingsPanelSavesThemForTheNextStart()
         Room.Run(Sub(r)
+                     ' In free mode, the start's mode, Check Bets offers the settings on its menu.
+                     Assert.Same(r.Form.CM_Settings, r.Form.Button_CheckBets.ContextMenu)
                      r.Choose(r.Form.MI_EditSettings)
                      Assert.True(r.Form.GB_Settings.Visible)
                      SetLimits(r.Form)
