@@ -89,10 +89,8 @@ Public Class BetTests
                      Dim f = r.Form
                      r.StartHosting(tokenMode:=True)
                      r.OpenLimits()
-                     For Each tokens In {Tuple.Create("Ann", 5), Tuple.Create("Cid", 9)}
-                         f.TB_TokenAvie.Text = tokens.Item1 : f.NUD_GetTokenAmount.Value = tokens.Item2
-                         r.Click(f.Button_AddTokens)
-                     Next
+                     r.PayIn("Ann", 5)
+                     r.PayIn("Cid", 9)
                      r.Bet("Ann", 6, "AAAB")
                      r.Bet("Bob", 12, "AA")
                      r.Click(f.Button_GetBets)
@@ -103,8 +101,8 @@ Public Class BetTests
                      Assert.False(f.Button_SpinWheel.Enabled)
 
                      ' With Ann and Bob paid up, the bypass lets the spin go ahead without Cid's bet.
-                     f.TB_TokenAvie.Text = "Ann" : f.NUD_GetTokenAmount.Value = 7 : r.Click(f.Button_AddTokens)
-                     f.TB_TokenAvie.Text = "Bob" : f.NUD_GetTokenAmount.Value = 12 : r.Click(f.Button_AddTokens)
+                     r.PayIn("Ann", 7)
+                     r.PayIn("Bob", 12)
                      r.ClearChat()
                      Assert.Same(f.CheckBetsBypass, f.Button_CheckBets.ContextMenu)
                      r.Choose(f.MI_ByPassNoneBetters)

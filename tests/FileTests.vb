@@ -65,17 +65,13 @@ Public Class FileTests
     Public Sub SavedPointsFileLoadsBackWithTheSameLists()
         Room.Run(Sub(r)
                      Dim f = r.Form
-                     For Each entry In {Tuple.Create("Ann Longname", 5), Tuple.Create("Bob", 12)}
-                         f.tb_pointsmanual.Text = entry.Item1 : f.NUD_manualadd.Value = entry.Item2
-                         r.Click(f.Button_addpoints)
-                     Next
+                     r.AddPoints("Ann Longname", 5)
+                     r.AddPoints("Bob", 12)
                      r.Click(f.Button_pointsday)
-                     f.tb_pointsmanual.Text = "Cid" : f.NUD_manualadd.Value = 30
-                     r.Click(f.Button_addpoints)
+                     r.AddPoints("Cid", 30)
                      r.Answers.Enqueue(DialogResult.Yes)
                      r.Click(f.button_movepoints)
-                     f.tb_pointsmanual.Text = "Dee" : f.NUD_manualadd.Value = 8
-                     r.Click(f.Button_addpoints)
+                     r.AddPoints("Dee", 8)
                      Dim lists = PointsLists(f)
                      Assert.Contains("Cid = 30", lists(3))
 

@@ -2,18 +2,13 @@ Imports System.Linq
 
 ''' <summary>Free mode's points lists (round, day, month, week by week) and the prize draw.</summary>
 Public Class PointsTests
-    Private Shared Sub Add(r As Room, avie As String, points As Integer)
-        r.Form.tb_pointsmanual.Text = avie : r.Form.NUD_manualadd.Value = points
-        r.Click(r.Form.Button_addpoints)
-    End Sub
-
     <Fact>
     Public Sub AddChangeAndSayPointsSavingEachChange()
         Room.Run(Sub(r)
                      Dim f = r.Form
-                     Add(r, "Ann", 5)
-                     Add(r, "Ann", 3)
-                     Add(r, "Bob", 12)
+                     r.AddPoints("Ann", 5)
+                     r.AddPoints("Ann", 3)
+                     r.AddPoints("Bob", 12)
                      f.CB_Pointsround.SelectedItem = "Ann"
                      Assert.Equal(8D, f.NUD_pointschange.Value)
                      f.NUD_pointschange.Value = 2
@@ -35,11 +30,11 @@ Public Class PointsTests
         Room.Run(Sub(r)
                      Dim f = r.Form
                      r.Click(f.Button_pointsmonth)
-                     Add(r, "Ann", 10)
+                     r.AddPoints("Ann", 10)
                      r.Click(f.Button_pointsday)
                      Assert.Equal("Add to Month", f.button_movepoints.Text)
-                     Add(r, "Ann", 5)
-                     Add(r, "Bob", 7)
+                     r.AddPoints("Ann", 5)
+                     r.AddPoints("Bob", 7)
                      r.Answers.Enqueue(DialogResult.No)
                      r.Click(f.button_movepoints)
                      Assert.Contains("Ann = 5", f.rtb_pointsday.Text)
@@ -66,8 +61,8 @@ Public Class PointsTests
                      r.Click(f.Button_DP)
                      Assert.Equal("Error No Winners to Draw From", r.Messages.Last())
                      r.Click(f.Button_pointsday)
-                     Add(r, "Ann", 5)
-                     Add(r, "Bob", 7)
+                     r.AddPoints("Ann", 5)
+                     r.AddPoints("Bob", 7)
                      r.ClearChat()
                      r.Click(f.Button_DP)
                      r.Click(f.Button_DP)

@@ -112,6 +112,18 @@ Public Class Room
         Say("ESP from " & avie & ": RLC:" & amount & ":" & codes)
     End Sub
 
+    ''' <summary>Adds tokens paid in by avie, as Add Tokens does with the name and amount typed in.</summary>
+    Public Sub PayIn(avie As String, tokens As Integer)
+        Form.TB_TokenAvie.Text = avie : Form.NUD_GetTokenAmount.Value = tokens
+        Click(Form.Button_AddTokens)
+    End Sub
+
+    ''' <summary>Adds points to avie in the points list on show, as Add does with the name and points typed in.</summary>
+    Public Sub AddPoints(avie As String, points As Integer)
+        Form.tb_pointsmanual.Text = avie : Form.NUD_manualadd.Value = points
+        Click(Form.Button_addpoints)
+    End Sub
+
     ''' <summary>The table's row of avie, or Nothing.</summary>
     Public Function Row(avie As String) As ListViewItem
         For Each item As ListViewItem In Form.ListView1.Items

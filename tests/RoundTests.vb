@@ -6,10 +6,7 @@ Public Class RoundTests
     Private Shared Sub TwoPlayersBet(r As Room, Optional tokenMode As Boolean = False)
         r.StartHosting(tokenMode)
         r.OpenLimits()
-        If tokenMode Then
-            r.Form.TB_TokenAvie.Text = "Ann" : r.Form.NUD_GetTokenAmount.Value = 50
-            r.Click(r.Form.Button_AddTokens)
-        End If
+        If tokenMode Then r.PayIn("Ann", 50)
         r.Bet("Ann", 10, "AQGF")
         r.Bet("Bob", 5, "AA")
         r.Click(r.Form.Button_GetBets)

@@ -12,10 +12,8 @@ Public Class SpinTests
         r.OpenLimits()
         r.Form.NUD_MaxPayout.Value = cap
         If tokenMode Then
-            r.Form.TB_TokenAvie.Text = "Ann" : r.Form.NUD_GetTokenAmount.Value = 100
-            r.Click(r.Form.Button_AddTokens)
-            r.Form.TB_TokenAvie.Text = "Bob" : r.Form.NUD_GetTokenAmount.Value = 10
-            r.Click(r.Form.Button_AddTokens)
+            r.PayIn("Ann", 100)
+            r.PayIn("Bob", 10)
         End If
         r.Bet("Ann", 2, AnnOn17)
         r.Bet("Bob", 1, BobOnZero)

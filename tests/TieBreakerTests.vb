@@ -6,10 +6,9 @@ Public Class TieBreakerTests
         Dim f = r.Form
         r.StartHosting()
         r.Click(f.Button_pointsday)
-        For Each entry In {Tuple.Create("Ann", 10), Tuple.Create("Bob", 10), Tuple.Create("Cid", 5)}
-            f.tb_pointsmanual.Text = entry.Item1 : f.NUD_manualadd.Value = entry.Item2
-            r.Click(f.Button_addpoints)
-        Next
+        r.AddPoints("Ann", 10)
+        r.AddPoints("Bob", 10)
+        r.AddPoints("Cid", 5)
         r.Click(f.Button_TieBreaker)
         Assert.Equal(3, f.CheckedListBox1.Items.Count)
         f.CheckedListBox1.SetItemChecked(f.CheckedListBox1.Items.IndexOf("10 - Ann"), True)
