@@ -11,5 +11,16 @@ fi
 dotnet build tests/RouletteHost.Tests.vbproj
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 cd tests/bin/Debug/net48
-MONO_IOMAP=all xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    RouletteHost.Tests.dll -parallel none -noshadow
+# Mono now and then aborts while finalizers run beside the form (an assertion in jit-info.c, a
+# double free in libgdiplus). A large nursery keeps collections, and so finalizers, between the
+# tests, where Room.Run collects; a run the runtime still crashes in (a signal, or no end in 15
+# minutes) is run again, never a failing test, which ends the run with xunit's own exit code.
+export MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace MONO_GC_PARAMS=nursery-size=256m
+for attempt in 1 2 3; do
+    status=0
+    timeout 900 xvfb-run -a mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+        RouletteHost.Tests.dll -parallel none -noshadow || status=$?
+    if [ $status -lt 124 ]; then exit $status; fi
+    echo "The test runner's Mono runtime crashed (status $status); running the tests again." >&2
+done
+exit $status

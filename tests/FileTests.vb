@@ -25,6 +25,7 @@ Public Class FileTests
                      Dim table = TableOf(r.Form)
                      Dim called = r.Form.LB_NumbersCalled.Items.Cast(Of Object)().Select(Function(n) n.ToString()).ToArray()
                      Dim takenIn = r.Form.Label_TakenIn.Text
+                     Dim today = r.Form.rtb_pointsday.Text
 
                      r.Reopen()
                      r.Click(r.Form.Button_Recover)
@@ -33,6 +34,8 @@ Public Class FileTests
                      Assert.Equal(1, Form1.RoundNumber)
                      Assert.Equal(tokenMode, r.Form.RB_TokenMode.Checked)
                      Assert.Equal(takenIn, r.Form.Label_TakenIn.Text)
+                     Assert.Equal(today.Replace(vbCr, ""), r.Form.rtb_pointsday.Text.Replace(vbCr, ""))
+                     Assert.NotEqual("", today)
                      Assert.True(r.Form.Button_NextRound.Enabled)
                      Assert.Equal("Recovery complete", r.Spoken().Last())
                  End Sub)

@@ -46,6 +46,9 @@ Public Class Room
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
         ui.Join()
+        ' The form's garbage is finalized here, while no form is in use (see run-tests.sh).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
