@@ -57,7 +57,7 @@ Public Class BetTests
                      r.Click(r.Form.Button_GetBets)
                      Assert.False(r.Form.Button_SpinWheel.Enabled)
                      r.Click(r.Form.Button_CheckBets)
-                     Assert.Equal({"Checking Bets", "Check OK, Time To Play"}, r.Spoken().Skip(r.Spoken().Count - 2).ToArray())
+                     Assert.Equal({"Checking Bets", "Check OK, Time To Play"}, r.LastSpoken(2))
                      Assert.True(r.Form.Button_SpinWheel.Enabled)
                  End Sub)
     End Sub

@@ -74,9 +74,8 @@ Public Class PointsTests
                      r.Answers.Enqueue(DialogResult.Yes)
                      r.Click(f.Button_DP)
                      Assert.Equal("All current Players have been called" & vbLf & "Do you wish to Reset ?", r.Messages.Last())
-                     Dim spoken = r.Spoken()
-                     Assert.Equal({"Everyone Called, Resetting List", "Drawing a Player at Random..."}, spoken.Skip(spoken.Count - 3).Take(2).ToArray())
-                     Assert.StartsWith("The Winner Is - ", spoken.Last())
+                     Assert.Equal({"Everyone Called, Resetting List", "Drawing a Player at Random..."}, r.LastSpoken(3).Take(2).ToArray())
+                     Assert.StartsWith("The Winner Is - ", r.Spoken().Last())
                  End Sub)
     End Sub
 End Class

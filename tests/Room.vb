@@ -27,13 +27,12 @@ Public Class Room
     End Sub
 
     ''' <summary>Opens Form1 with a running chat client (or none), runs body, then closes it.</summary>
-    Public Shared Sub Run(body As Action(Of Room), Optional chatRunning As Boolean = True, Optional prepare As Action(Of Room) = Nothing)
+    Public Shared Sub Run(body As Action(Of Room), Optional chatRunning As Boolean = True)
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim ui As New Thread(Sub()
                                  Dim r As New Room()
                                  Try
                                      If chatRunning Then File.WriteAllText(r.ChatFile, "")
-                                     If prepare IsNot Nothing Then prepare(r)
                                      r.Open()
                                      body(r)
                                  Catch ex As Exception
@@ -161,6 +160,12 @@ Public Class Room
         Return result
     End Function
 
+    ''' <summary>The last count lines the host has spoken.</summary>
+    Public Function LastSpoken(count As Integer) As String()
+        Dim lines As List(Of String) = Spoken()
+        Return lines.GetRange(lines.Count - count, count).ToArray()
+    End Function
+
     Public Function ChatLines() As String()
         Return File.ReadAllLines(ChatFile)
     End Function
@@ -180,17 +185,6 @@ Public Class Room
         Click(Form.Button_Start)
         Assert.Equal(1, Form1.RoundNumber)
     End Sub
-
-    ''' <summary>Calls one of Form1's private members, as its own callers do.</summary>
-    Public Function CallPrivate(name As String, ParamArray args() As Object) As Object
-        Dim found As MethodInfo = GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-        Try
-            Return found.Invoke(Form, args)
-        Catch ex As TargetInvocationException
-            ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
-            Return Nothing
-        End Try
-    End Function
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         For Each open As Form In Application.OpenForms

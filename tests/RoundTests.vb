@@ -12,11 +12,6 @@ Public Class RoundTests
         r.Click(r.Form.Button_GetBets)
     End Sub
 
-    Private Shared Function Tail(r As Room, count As Integer) As String()
-        Dim spoken = r.Spoken()
-        Return spoken.Skip(spoken.Count - count).ToArray()
-    End Function
-
     <Fact>
     Public Sub NextRoundInFreeModeClearsTheTableAndRoundPoints()
         Room.Run(Sub(r)
@@ -26,7 +21,7 @@ Public Class RoundTests
                      r.Click(r.Form.Button_SpinWheel)
                      r.Click(r.Form.Button_NextRound)
                      Assert.Equal(2, Form1.RoundNumber)
-                     Assert.Equal({" * Starting Round 2 * ", "*** Starting New Roulette Game ***", " * Register Your Bets Now If You Want To Play * "}, Tail(r, 3))
+                     Assert.Equal({" * Starting Round 2 * ", "*** Starting New Roulette Game ***", " * Register Your Bets Now If You Want To Play * "}, r.LastSpoken(3))
                      Assert.Equal(0, r.Form.ListView1.Items.Count)
                      Assert.Equal("", r.Form.rtb_pointsround.Text)
                      Assert.Contains("Ann = 380", r.Form.rtb_pointsday.Text)
@@ -53,12 +48,12 @@ Public Class RoundTests
                      r.StartHosting()
                      f.NUD_MinPlain.Value = 5 : f.NUD_MaxPlain.Value = 50 : f.NUD_MaxBet.Value = 0 : f.NUD_MaxPayout.Value = 900
                      r.Click(f.Button_AskForRegs)
-                     Assert.Equal({"*** Starting New Roulette Game ***", " * We are Currently on Round 1 * ", " * Register Your Bets Now If You Want To Play * "}, Tail(r, 3))
+                     Assert.Equal({"*** Starting New Roulette Game ***", " * We are Currently on Round 1 * ", " * Register Your Bets Now If You Want To Play * "}, r.LastSpoken(3))
                      r.Click(f.Button_SayLimits)
                      Assert.Equal({" * The Bet Limits Are As Follows (Min/Max)* ",
                                    "Plain: '5/50' - Split: '100/100' - Corner: '100/100' - Street: '100/100' ",
                                    "Line: '100/100' - 5-No: '100/100' - Doz/Col: '100/100' - Simple: '100/100' ",
-                                   " * There is No Maximum Bet Limit * ", " * The Maximum Payout is - 900* "}, Tail(r, 5))
+                                   " * There is No Maximum Bet Limit * ", " * The Maximum Payout is - 900* "}, r.LastSpoken(5))
                  End Sub)
     End Sub
 
@@ -68,7 +63,7 @@ Public Class RoundTests
                      Dim f = r.Form
                      TwoPlayersBet(r, tokenMode:=True)
                      r.Click(f.Button_ListPlayers)
-                     Assert.Equal({" * Listing Players & Bet Totals * ", "Ann - Total Bet = 20 - Total Tokens = 50", "Bob - Total Bet = 5 - Total Tokens = 0", " * End Of List * "}, Tail(r, 4))
+                     Assert.Equal({" * Listing Players & Bet Totals * ", "Ann - Total Bet = 20 - Total Tokens = 50", "Bob - Total Bet = 5 - Total Tokens = 0", " * End Of List * "}, r.LastSpoken(4))
                      r.Row("Ann").Selected = True
                      r.Pump()
                      Assert.Equal({"10t - Plain 17", "10t - Number Odd"}, f.ListBox1.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray())
@@ -95,22 +90,22 @@ Public Class RoundTests
                      TwoPlayersBet(r)
                      r.Row("Ann").Selected = True
                      r.Click(f.Button_ListPlayersBets)
-                     Assert.Equal({" * Ann's Bets are as Follows * ", "10t bet on - Plain 17", "10t bet on - Number Odd", " * End Of List * "}, Tail(r, 4))
+                     Assert.Equal({" * Ann's Bets are as Follows * ", "10t bet on - Plain 17", "10t bet on - Number Odd", " * End Of List * "}, r.LastSpoken(4))
                      r.Click(f.Button_CheckBets)
                      Form1.randObj = New Random(22)
                      r.Click(f.Button_SpinWheel)
                      r.Bet("Ann", 10, "AB")
                      r.Click(f.Button_ListPlayersBets)
-                     Assert.Equal({" * Ann's Winning Bets were as Follows * ", "10t bet on - Plain 17 - Winning 360", "10t bet on - Number Odd - Winning 20", " * End Of List * "}, Tail(r, 4))
+                     Assert.Equal({" * Ann's Winning Bets were as Follows * ", "10t bet on - Plain 17 - Winning 360", "10t bet on - Number Odd - Winning 20", " * End Of List * "}, r.LastSpoken(4))
                      r.Choose(f.MI_ListAllBets)
-                     Assert.Equal({" * Ann's Bets are as Follows * ", "10t bet on - Plain 17", "10t bet on - Number Odd", " * End Of List * "}, Tail(r, 4))
+                     Assert.Equal({" * Ann's Bets are as Follows * ", "10t bet on - Plain 17", "10t bet on - Number Odd", " * End Of List * "}, r.LastSpoken(4))
                      r.Row("Bob").Selected = True
                      r.Click(f.Button_ListPlayersBets)
                      Assert.Equal("Error Bob Did not Win anything this round", r.Messages.Last())
                      r.Answers.Enqueue(DialogResult.Yes)
                      r.Choose(f.MI_WinningBetsForAllPlayers)
                      Assert.Equal({" * Listing ALL winning Bets for ALL players * ", "------------------------------------------------", " * Ann's Winning Bets were as Follows * ",
-                                   "10t bet on - Plain 17 - Winning 360", "10t bet on - Number Odd - Winning 20", " * End Of List * "}, Tail(r, 6))
+                                   "10t bet on - Plain 17 - Winning 360", "10t bet on - Number Odd - Winning 20", " * End Of List * "}, r.LastSpoken(6))
                  End Sub)
     End Sub
 

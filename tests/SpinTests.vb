@@ -33,7 +33,7 @@ Public Class SpinTests
                      BetAndSpin(r, 22)
                      Assert.Equal(17, Form1.LastWinningNumber)
                      Assert.Equal("17", r.Form.LB_NumbersCalled.Items(0).ToString())
-                     Assert.Equal({" * Dropping Ball Now, Where Will It Land ? * ", " * The Winning Number Is '17' * "}, r.Spoken().Skip(r.Spoken().Count - 2).ToArray())
+                     Assert.Equal({" * Dropping Ball Now, Where Will It Land ? * ", " * The Winning Number Is '17' * "}, r.LastSpoken(2))
                      Assert.Equal(186, RoundPoints("Ann"))
                      Assert.Equal(0, RoundPoints("Bob"))
                      Assert.Contains("Ann = 186", r.Form.rtb_pointsround.Text)
@@ -76,8 +76,7 @@ Public Class SpinTests
                      ' Ann: 100 - 24 bet + 150 capped win; Bob: 10 - 4 bet.
                      Assert.Equal("226", r.Row("Ann").SubItems(2).Text)
                      Assert.Equal("6", r.Row("Bob").SubItems(2).Text)
-                     Dim spoken = r.Spoken()
-                     Assert.Equal({" * The Winning Number Is '17' * ", "Ann wins 150t", "Bob wins 0t", " * End of Winners * "}, spoken.Skip(spoken.Count - 4).ToArray())
+                     Assert.Equal({" * The Winning Number Is '17' * ", "Ann wins 150t", "Bob wins 0t", " * End of Winners * "}, r.LastSpoken(4))
                  End Sub)
     End Sub
 End Class

@@ -22,8 +22,7 @@ Public Class TieBreakerTests
     Public Sub TieBreakerCollectsPicksAndRanksThemByDistance()
         Room.Run(Sub(r)
                      StartTie(r)
-                     Dim spoken = r.Spoken()
-                     Assert.Equal({"Starting New TieBreaker", "Only The Following People May Answer", "Ann", "Bob", "Please ESP Dealer a Number from 1 to 100 now"}, spoken.Skip(spoken.Count - 5).ToArray())
+                     Assert.Equal({"Starting New TieBreaker", "Only The Following People May Answer", "Ann", "Bob", "Please ESP Dealer a Number from 1 to 100 now"}, r.LastSpoken(5))
                      r.Say("ESP from Ann: 1")
                      r.Say("ESP from Bob: my pick is 100")
                      r.Click(r.Form.Button_GetNumbers)
@@ -32,7 +31,7 @@ Public Class TieBreakerTests
                      r.ClearChat()
                      r.Form.Button_PickNumber.Enabled = True
                      r.Click(r.Form.Button_PickNumber)
-                     spoken = r.Spoken()
+                     Dim spoken = r.Spoken()
                      Dim drawn = CInt(spoken(0).Substring("The Host picks ".Length))
                      Dim distances = {Math.Abs(drawn - 1), Math.Abs(drawn - 100)}
                      Dim closest = If(distances(0) <= distances(1), 0, 1)
