@@ -3,12 +3,14 @@
 # runs the tests on the real form under Xvfb.
 set -e
 cd "$(dirname "$0")"
-need="mono-runtime libmono-system-windows-forms4.0-cil mono-devel libmono-system-xml-linq4.0-cil xvfb xauth gcc"
+need="mono-runtime libmono-system-windows-forms4.0-cil mono-devel libmono-system-xml-linq4.0-cil xvfb xauth gcc fonts-liberation"
 if ! dpkg -s $need > /dev/null 2>&1; then
     apt-get update
     DEBIAN_FRONTEND=noninteractive apt-get install -y $need
 fi
 dotnet build tests/RouletteHost.Tests.vbproj
+# The form's font, Microsoft Sans Serif, is given as Liberation Sans, as in the README's start.
+export FONTCONFIG_FILE="$PWD/fonts.conf"
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 cd tests/bin/Debug/net48
 # Mono now and then aborts while finalizers run beside the form (an assertion in jit-info.c, a
