@@ -299,7 +299,7 @@ Partial Public Class Form1
         'NUD_pointschange
         '
         Me.NUD_pointschange.Location = New System.Drawing.Point(8, 184)
-        Me.NUD_pointschange.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.NUD_pointschange.Maximum = New Decimal(New Integer() {2147483647, 0, 0, 0})
         Me.NUD_pointschange.Name = "NUD_pointschange"
         Me.NUD_pointschange.Size = New System.Drawing.Size(56, 20)
         Me.NUD_pointschange.TabIndex = 5

@@ -635,8 +635,7 @@ Partial Public Class Form1
                 Dim currentscore As Integer
 
                 currentscore = myarround2.GetValue(compare)
-                ' Preloads the change box with the current score. NumericUpDown throws if the
-                ' score lies outside its Minimum and Maximum.
+                ' Preloads the change box with the current score.
                 NUD_pointschange.Value = currentscore
             End If
         End If

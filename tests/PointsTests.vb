@@ -6,22 +6,22 @@ Public Class PointsTests
     Public Sub AddChangeAndSayPointsSavingEachChange()
         Room.Run(Sub(r)
                      Dim f = r.Form
-                     r.AddPoints("Ann", 5)
-                     r.AddPoints("Ann", 3)
+                     r.AddPoints("Ann", 5000)
+                     r.AddPoints("Ann", 10000)
                      r.AddPoints("Bob", 12)
                      f.CB_Pointsround.SelectedItem = "Ann"
-                     Assert.Equal(8D, f.NUD_pointschange.Value)
-                     f.NUD_pointschange.Value = 2
+                     Assert.Equal(15000D, f.NUD_pointschange.Value)
+                     f.NUD_pointschange.Value = 12000
                      r.Click(f.Button_changepoints)
-                     Assert.Equal({"Ann Has been Manually added to this round with 5 Points",
-                                   "This Rounds Points for Ann have been Manually Changed from 5 to 8",
+                     Assert.Equal({"Ann Has been Manually added to this round with 5000 Points",
+                                   "This Rounds Points for Ann have been Manually Changed from 5000 to 15000",
                                    "Bob Has been Manually added to this round with 12 Points",
-                                   "This Rounds Points for Ann have been Manually Changed from 8 to 2"}, r.Spoken().ToArray())
-                     Assert.Equal("Bob = 12" & vbLf & "Ann = 2" & vbLf, f.rtb_pointsround.Text.Replace(vbCr, ""))
-                     Assert.Contains("Ann = 2", File.ReadAllText(r.InFolder("RoulettePoints.hps")))
+                                   "This Rounds Points for Ann have been Manually Changed from 15000 to 12000"}, r.Spoken().ToArray())
+                     Assert.Equal("Ann = 12000" & vbLf & "Bob = 12" & vbLf, f.rtb_pointsround.Text.Replace(vbCr, ""))
+                     Assert.Contains("Ann = 12000", File.ReadAllText(r.InFolder("RoulettePoints.hps")))
                      r.ClearChat()
                      r.Click(f.Button_saypoints)
-                     Assert.Equal({"Points For Round 0", "Bob = 12", "Ann = 2", " ++ End of Points ++ "}, r.Spoken().ToArray())
+                     Assert.Equal({"Points For Round 0", "Ann = 12000", "Bob = 12", " ++ End of Points ++ "}, r.Spoken().ToArray())
                  End Sub)
     End Sub
 
