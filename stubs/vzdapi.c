@@ -18,12 +18,17 @@ static const char *chat_path(void)
     return (p && *p) ? p : "vzchat.txt";
 }
 
+/* Appends a line of its own, after a line feed where the file's last line has none. */
 static int append_line(const char *prefix, const char *name, const char *txt)
 {
-    FILE *f = fopen(chat_path(), "a");
+    FILE *f = fopen(chat_path(), "a+");
+    int last = '\n';
     if (!f)
         return 0;
-    fprintf(f, "%s%s: %s\n", prefix, name, txt ? txt : "");
+    if (fseek(f, -1, SEEK_END) == 0)
+        last = fgetc(f);
+    fseek(f, 0, SEEK_END);
+    fprintf(f, "%s%s%s: %s\n", last == '\n' ? "" : "\n", prefix, name, txt ? txt : "");
     fclose(f);
     return 1;
 }
@@ -65,15 +70,16 @@ int DapiESP(char *avatar, char *txt, int timeout)
 }
 
 /*
- * Returns the room's text with every line preceded and ended by a line feed, at most length
- * characters from its end. The caller's runtime frees the result, so it comes from malloc.
+ * Returns the room's text with a line feed before every line, at most length characters from
+ * its end; the last line ends with one only where the chat file's does. The caller's runtime
+ * frees the result, so it comes from malloc.
  */
 char *DapiGetText(char *buffer, int length, int timeout)
 {
     FILE *f = fopen(chat_path(), "rb");
     size_t cap = 4096, n = 0;
     char *text = malloc(cap), *out;
-    int c, at_line_start = 1;
+    int c;
     (void)buffer;
     (void)timeout;
     if (!text)
@@ -93,12 +99,9 @@ char *DapiGetText(char *buffer, int length, int timeout)
                 text = grown;
             }
             text[n++] = (char)c;
-            at_line_start = (c == '\n');
         }
         fclose(f);
     }
-    if (!at_line_start)
-        text[n++] = '\n';
     text[n] = '\0';
     if (length < 0)
         length = 0;
