@@ -47,8 +47,9 @@ Partial Public Class Form1
                         myint2 = InStr(myint, RichTextBox1.Text, ": ")
                         If myint2 < 1 Then myint2 = RichTextBox1.TextLength
                         myplayer = Mid(RichTextBox1.Text, myint + 9, myint2 - myint - 9)
-                        ' The bet text runs to the next line feed.
+                        ' The bet text runs to the next line feed, or to the end of the text.
                         mypos = InStr(myint2, RichTextBox1.Text, vbLf)
+                        If mypos = 0 Then mypos = RichTextBox1.TextLength + 1
                         Dim mystring2 As String = UCase(Mid(RichTextBox1.Text, myint2 + 2, mypos - myint2 - 2))
                         ' Messages shorter than 7 characters are ignored. So are players whose
                         ' bets the host cleared later in the text.
@@ -58,9 +59,10 @@ Partial Public Class Form1
                             ' later, and no spaces. For "XXX:25:..." myindexer is 7 and the amount
                             ' text is "25".
                             If Mid(mystring2, 4, 1) = ":" And myindexer > 0 And InStr(mystring2, " ") = 0 Then
-                                myplayer2 = RemoveLetters(Mid(mystring2, 5, myindexer - 5))
+                                Integer.TryParse(RemoveLetters(Mid(mystring2, 5, myindexer - 5)), myplayer2)
                                 ' Comparing the parsed number with its own text rejects amounts
-                                ' such as "025" that would not print back identically.
+                                ' such as "025", or too large for an Integer (parsed as 0), that
+                                ' would not print back identically.
                                 If RemoveLetters(Mid(mystring2, myindexer)) = 0 And myplayer2.ToString = Mid(mystring2, 5, myindexer - 5) Then
                                     AddRegBetString(myplayer, myplayer2, Mid(mystring2, myindexer + 1))
                                 End If
@@ -100,8 +102,8 @@ Partial Public Class Form1
         Dim pos As Integer = Place
         ' Searches only from the bet's position onward, so a clear announced before the bet does
         ' not cancel it. The match includes both line feeds, so the announcement must fill a whole
-        ' line.
-        If InStr(pos, RichTextBox1.Text, vbLf & hostname & ": " & Avie & "'s Bets have been Cleared" & vbLf) > 0 Then
+        ' line; the text's end counts as a line feed.
+        If InStr(pos, RichTextBox1.Text & vbLf, vbLf & hostname & ": " & Avie & "'s Bets have been Cleared" & vbLf) > 0 Then
             Return False
         Else
             Return True

@@ -41,6 +41,7 @@ Partial Public Class Form1
                     brack = nl
                 End If
                 finish = InStr(Pos + 2, RichTextBox1.Text, ControlChars.Lf)
+                If finish = 0 Then finish = RichTextBox1.TextLength + 1
                 ' The phrase must fall before the end of this line. Otherwise it belongs to a
                 ' later chat line and this match is skipped.
                 If brack < finish And brack > 0 Then

@@ -92,6 +92,7 @@ Partial Public Class Form1
                     ' marks the start of the line that banner was spoken on.
                     While (P < PtNew)
                         P = InStr(PtOld + 1, RichTextBox1.Text, vbLf)
+                        If P = 0 Then P = RichTextBox1.TextLength + 1
                         If P < PtNew Then
                             PtOld = P
                         End If
@@ -99,7 +100,7 @@ Partial Public Class Form1
                     ' Chat lines read "Name: message", so the name is the text between that line
                     ' feed and the first ": ". For example, "\nHost1: * Roulette Hoster..." gives
                     ' "Host1".
-                    P = InStr(PtOld, RichTextBox1.Text, ": ")
+                    P = InStr(PtOld + 1, RichTextBox1.Text, ": ")
                     hostname = Mid(RichTextBox1.Text, PtOld + 1, (P - PtOld - 1))
                 End If
             End If
@@ -370,11 +371,12 @@ Partial Public Class Form1
                     End If
                     Stringtemp = Mid(RichTextBox1.Text, PtNew + 9, Sect - PtNew - 9)
                     PtOld = InStr(Sect, RichTextBox1.Text, vbLf)
+                    If PtOld = 0 Then PtOld = RichTextBox1.TextLength + 1
                     'Find out if the Number is in the Range
                     Holder = Mid(RichTextBox1.Text, Sect + 2, PtOld - Sect - 2)
-                    Number = RemoveLetters(Holder)
-                    ' Only picks from 1 to 100 are kept. Text without digits gives 0 and is
-                    ' dropped.
+                    Integer.TryParse(RemoveLetters(Holder), Number)
+                    ' Only picks from 1 to 100 are kept. Text without digits, or with more than
+                    ' an Integer holds, gives 0 and is dropped.
                     If (Number > 0) And (Number < 101) Then   'Found an ESP from Player.  Place them in the Array
                         ' Later ESPs from the same name overwrite the earlier pick in the same
                         ' slot, so the latest pick counts.

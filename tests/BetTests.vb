@@ -6,7 +6,8 @@ Public Class BetTests
     Public Sub GetBetsFillsTheTableFromEspsAndBacksUp()
         Room.Run(Sub(r)
                      r.StartHosting()
-                     r.Say("ESP from Ann Lee: rlc:10:aablgi")
+                     ' The chat's last line need not end in a line feed.
+                     File.AppendAllText(r.ChatFile, "ESP from Ann Lee: rlc:10:aablgi")
                      r.Click(r.Form.Button_GetBets)
                      Assert.Equal({"10", "10", "10", "0"}, {r.Stake("Ann Lee", "AA"), r.Stake("Ann Lee", "BL"), r.Stake("Ann Lee", "GI"), r.Stake("Ann Lee", "AB")})
                      Assert.Equal("30", r.Row("Ann Lee").SubItems(1).Text)
@@ -28,6 +29,7 @@ Public Class BetTests
                      r.Say("ESP from Ann: RLC:10: AA")
                      r.Say("ESP from Ann: RLC-10-AB")
                      r.Say("ESP from Ann: RLC:10AC")
+                     r.Say("ESP from Ann: RLC:99999999999:AA")
                      r.Say("Ann: RLC:10:AD")
                      r.Bet("Bob", 5, "AEAFZZ")
                      r.Bet("Cid", 7, "AG")

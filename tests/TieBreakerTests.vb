@@ -46,6 +46,7 @@ Public Class TieBreakerTests
                      StartTie(r)
                      r.Say("ESP from Ann: 0")
                      r.Say("ESP from Bob: 101")
+                     r.Say("ESP from Bob: 12345678901")
                      r.Say("ESP from Cid: 30")
                      r.Click(r.Form.Button_GetNumbers)
                      Assert.Equal("", r.Form.RTB_TieBreaker.Text)
@@ -62,6 +63,10 @@ Public Class TieBreakerTests
                      r.Click(r.Form.Button_GetNumbers)
                      Assert.Contains("ESP to Ann: Your Pick has been change to 44", r.ChatLines())
                      Assert.Equal({"Ann - 44", "Bob - 43"}, r.Form.RTB_TieBreaker.Lines.Where(Function(l) l <> "").ToArray())
+                     ' The chat's last line need not end in a line feed.
+                     File.AppendAllText(r.ChatFile, "ESP from Bob: 45")
+                     r.Click(r.Form.Button_GetNumbers)
+                     Assert.Equal({"Ann - 44", "Bob - 45"}, r.Form.RTB_TieBreaker.Lines.Where(Function(l) l <> "").ToArray())
                  End Sub)
     End Sub
 

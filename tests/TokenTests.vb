@@ -43,7 +43,8 @@ Public Class TokenTests
                      r.Say("Bob: I sent you tokens from my stash")
                      r.Click(f.Button_GetTokens)
                      Assert.Equal({"Cid", "1"}, {f.TB_TokenAvie.Text, f.NUD_GetTokenAmount.Value.ToString()})
-                     r.Say("<system>: You've received 12 tokens from Dee 2.")
+                     ' The chat's last line need not end in a line feed.
+                     File.AppendAllText(r.ChatFile, "<system>: You've received 12 tokens from Dee 2.")
                      r.Click(f.Button_GetTokens)
                      Assert.Equal({"Dee 2", "12"}, {f.TB_TokenAvie.Text, f.NUD_GetTokenAmount.Value.ToString()})
                  End Sub)
