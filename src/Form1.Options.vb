@@ -3,8 +3,4 @@ Option Explicit On
 
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
-#Region " Windows Form Designer generated declarafields "
-
-#End Region
-
 End Class

@@ -8,13 +8,6 @@ Partial Public Class Form1
     Private ar As Date
     Private at As Date
 
-    ' Variables for The Callers Saying
-
-    ' Global Variables for Current Round
-
-    ' Global Variables for Saying the Current Roulette Board
-
-
     ' ======================================= Load and Save Game Settings ======================================================================
     Private Function SaveSettings(ByVal filename As String)
         RTB_FileTemp.Clear()

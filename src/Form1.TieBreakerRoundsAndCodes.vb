@@ -1,11 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "CON Speech Voice"
-#End Region
-
-
-
     Private Sub Button_NeedsToAnswer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_NeedsToAnswer.Click
         ' Runs the GetNumbers handler synchronously so RoundNames is current before it is checked.
         ' PerformClick raises nothing while that button is disabled or hidden.
@@ -668,8 +663,5 @@ Partial Public Class Form1
         Next
 
     End Function
-
-#Region "Windows Form Designer generated code"
-#End Region
 
 End Class
