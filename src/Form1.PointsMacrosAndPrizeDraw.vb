@@ -593,7 +593,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button_DP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_DP.Click
+    Private Sub Button_DP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_DP.Click
         Button_DP.Enabled = False
         If rtb_pointsday.Text = "" Then
             MsgBox("Error No Winners to Draw From")

@@ -5,10 +5,10 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Runs the startup announcements, then reads the chat text to learn the host's name from the
-    ''' banner line spoken here. Recoving = 0 is a fresh start; any other value only restores the
+    ''' banner line spoken here. Recovering = 0 is a fresh start; any other value only restores the
     ''' controls. Returns True only when a host name was found.
     ''' </summary>
-    Private Function [Start](ByVal Recoving As Integer)
+    Private Function Start(ByVal Recovering As Integer)
         Button_Recover.Enabled = False
         Dim RetString
         'Check to see if Dapi Is active
@@ -114,7 +114,7 @@ Partial Public Class Form1
             Button_ListPlayersBets.Enabled = True
             ' A recovery skips the host announcement and does not start a new round, so a game
             ' already in progress is left alone.
-            If (Recoving = 0) Then
+            If (Recovering = 0) Then
                 Stringd = "Your Host is " + hostname
                 DapiSpeak(Stringd, 5000)
                 Button_NextRound.Enabled = True
@@ -143,7 +143,7 @@ Partial Public Class Form1
         Return RetString
     End Function
 
-    Private Sub Button_GetWords_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetBets.Click
+    Private Sub Button_GetBets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetBets.Click
         ' The button stays off while GetBetsFunction runs, so it cannot be clicked again mid-run.
         Button_GetBets.Enabled = False
         GetBetsFunction()
