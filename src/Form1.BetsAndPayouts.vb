@@ -2,8 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
 
-    Dim n As DateTime
-    Dim s As DateTime
+    Dim list_start As DateTime
 #End Region
 
     ''' <summary>

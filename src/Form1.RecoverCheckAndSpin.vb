@@ -1,11 +1,10 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private a As DateTime
-    Private r As DateTime
-    Private t As DateTime
-    Private ao As DateTime
-    Private ap As DateTime
+    Private check_start As DateTime
+    Private regs_start As DateTime
+    Private check_now As DateTime
+    Private list_now As DateTime
 
     Private Sub Button_Recover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Recover.Click
         Dim val As Integer
@@ -278,15 +277,15 @@ Partial Public Class Form1
         Dim curentinputb As Integer
         Dim ts As TimeSpan
 
-        r = Now
+        check_start = Now
         DapiSpeak("Checking Bets", 5000)
-        ao = Now : ts = ao.Subtract(r)
+        check_now = Now : ts = check_now.Subtract(check_start)
 
-        ' r is taken before DapiSpeak, so time spent inside the call counts toward interval. This
-        ' loop blocks the UI thread until interval ms have passed, so announcements don't overlap.
-        ' An interval of 0 or less gives no wait.
+        ' check_start is taken before DapiSpeak, so time spent inside the call counts toward
+        ' interval. This loop blocks the UI thread until interval ms have passed, so announcements
+        ' don't overlap. An interval of 0 or less gives no wait.
         While (ts.TotalMilliseconds < interval)
-            ao = Now : ts = ao.Subtract(r)
+            check_now = Now : ts = check_now.Subtract(check_start)
         End While
 
 
@@ -319,23 +318,23 @@ Partial Public Class Form1
             ' maximum of 0 means no maximum.
             If (LB_TooLow.Items.Count() + LB_TooHigh.Items.Count()) <> 0 Or NUD_MaxBet.Value < curr_tokenbet And NUD_MaxBet.Value > 0 Or curr_tokenbet > curr_total And RB_TokenMode.Checked = True Then 'Not bet or too little or too iighI
                 curr_status = False
-                r = Now
+                check_start = Now
                 DapiSpeak(" - " & ListView1.Items(i).SubItems(0).Text & " - ", 5000)
-                ao = Now : ts = ao.Subtract(r)
+                check_now = Now : ts = check_now.Subtract(check_start)
                 While (ts.TotalMilliseconds < interval)
-                    ao = Now : ts = ao.Subtract(r)
+                    check_now = Now : ts = check_now.Subtract(check_start)
                 End While
                 If LB_TooLow.Items.Count <> 0 Then
                     cig = "Your Bets are Too low in - "
                     For curentindb = 0 To LB_TooLow.Items.Count - 1
                         cig = cig + LB_TooLow.Items(curentindb) + ", "
                     Next
-                    r = Now
+                    check_start = Now
                     ' Drops the trailing ", " left by the loop.
                     DapiSpeak(Mid(cig, 1, cig.Length - 2), 5000)
-                    ao = Now : ts = ao.Subtract(r)
+                    check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
-                        ao = Now : ts = ao.Subtract(r)
+                        check_now = Now : ts = check_now.Subtract(check_start)
                     End While
                 End If
                 If LB_TooHigh.Items.Count <> 0 Then
@@ -343,26 +342,26 @@ Partial Public Class Form1
                     For curentinputb = 0 To LB_TooHigh.Items.Count - 1
                         cig = cig + LB_TooHigh.Items(curentinputb) + ", "
                     Next
-                    r = Now
+                    check_start = Now
                     DapiSpeak(Mid(cig, 1, cig.Length - 2), 5000)
-                    ao = Now : ts = ao.Subtract(r)
+                    check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
-                        ao = Now : ts = ao.Subtract(r)
+                        check_now = Now : ts = check_now.Subtract(check_start)
                     End While
                 End If
                 If NUD_MaxBet.Value < curr_tokenbet And NUD_MaxBet.Value > 0 Then
-                    r = Now
+                    check_start = Now
                     DapiSpeak("Your TotalBets are over the Maximum of " + NUD_MaxBet.Value.ToString, 5000)
-                    ao = Now : ts = ao.Subtract(r)
+                    check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
-                        ao = Now : ts = ao.Subtract(r)
+                        check_now = Now : ts = check_now.Subtract(check_start)
                     End While
                 End If
 
                 If curr_tokenbet > curr_total And RB_TokenMode.Checked = True Then
 
                     'say message
-                    r = Now
+                    check_start = Now
                     ' "More" is added only when the player already holds tokens, e.g. bet 12 with
                     ' tokens 5 gives "You Need to Pay 7t More".
                     If curr_total <> 0 Then
@@ -372,9 +371,9 @@ Partial Public Class Form1
                     End If
 
                     'say message end
-                    ao = Now : ts = ao.Subtract(r)
+                    check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
-                        ao = Now : ts = ao.Subtract(r)
+                        check_now = Now : ts = check_now.Subtract(check_start)
                     End While
                 End If
 
@@ -389,11 +388,11 @@ Partial Public Class Form1
             If bypass = False Then
                 For i = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(i).SubItems(1).Text = "0" Then
-                        r = Now
+                        check_start = Now
                         DapiSpeak(ListView1.Items(i).SubItems(0).Text + " you have Tokens on the table, but have not made a bet", 5000)
-                        ao = Now : ts = ao.Subtract(r)
+                        check_now = Now : ts = check_now.Subtract(check_start)
                         While (ts.TotalMilliseconds < interval)
-                            ao = Now : ts = ao.Subtract(r)
+                            check_now = Now : ts = check_now.Subtract(check_start)
                         End While
                         curr_status = False
                     End If
@@ -412,11 +411,11 @@ Partial Public Class Form1
         If curr_status = True Then 'status of bets that is being checked, so they can all be set to a state.
             'say message
             Button_SpinWheel.Enabled = True
-            r = Now
+            check_start = Now
             DapiSpeak("Check OK, Time To Play", 5000)
-            ao = Now : ts = ao.Subtract(r)
+            check_now = Now : ts = check_now.Subtract(check_start)
             While (ts.TotalMilliseconds < interval)
-                ao = Now : ts = ao.Subtract(r)
+                check_now = Now : ts = check_now.Subtract(check_start)
             End While
 
         Else
@@ -494,33 +493,33 @@ Partial Public Class Form1
 
         'to list registerd players
         Button_ListPlayers.Enabled = False
-        s = Now
+        list_start = Now
         DapiSpeak(" * Listing Players & Bet Totals * ", 5000)
-        ap = Now : ts = ap.Subtract(s)
+        list_now = Now : ts = list_now.Subtract(list_start)
 
         While (ts.TotalMilliseconds < interval)
-            ap = Now : ts = ap.Subtract(s)
+            list_now = Now : ts = list_now.Subtract(list_start)
         End While
 
         For i = 0 To ListView1.Items.Count - 1
-            s = Now
+            list_start = Now
             ' Free mode reads out only the total bet, while token mode also gives the tokens held.
             If RB_FreeMode.Checked = True Then
                 DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text.ToString, 5000)
             Else
                 DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text.ToString + " - Total Tokens = " + ListView1.Items(i).SubItems(2).Text.ToString, 5000)
             End If
-            ap = Now : ts = ap.Subtract(s)
+            list_now = Now : ts = list_now.Subtract(list_start)
             While (ts.TotalMilliseconds < interval)
-                ap = Now : ts = ap.Subtract(s)
+                list_now = Now : ts = list_now.Subtract(list_start)
             End While
         Next
-        s = Now
+        list_start = Now
         DapiSpeak(" * End Of List * ", 5000)
-        ap = Now : ts = ap.Subtract(s)
+        list_now = Now : ts = list_now.Subtract(list_start)
 
         While (ts.TotalMilliseconds < interval)
-            ap = Now : ts = ap.Subtract(s)
+            list_now = Now : ts = list_now.Subtract(list_start)
         End While
 
         Button_ListPlayers.Enabled = True

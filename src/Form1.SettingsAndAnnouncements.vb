@@ -2,11 +2,11 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ' Variables for Sleep Command
-    Private u As Date
-    Private v As Date
-    Private aq As Date
-    Private ar As Date
-    Private at As Date
+    Private limits_start As Date
+    Private bets_start As Date
+    Private regs_now As Date
+    Private limits_now As Date
+    Private bets_now As Date
 
     ' ======================================= Load and Save Game Settings ======================================================================
     Private Function SaveSettings(ByVal filename As String)
@@ -133,60 +133,60 @@ Partial Public Class Form1
         ' The button stays disabled for the whole announcement and is enabled again only after the
         ' last wait.
         Button_AskForRegs.Enabled = False
-        t = Now()
+        regs_start = Now()
         Dim txt As String = "*** Starting New Roulette Game ***"
-        ' t is taken before speaking, so interval is counted from the start of each line, not from
-        ' its end.
+        ' regs_start is taken before speaking, so interval is counted from the start of each line,
+        ' not from its end.
         DapiSpeak(txt, 5000)
-        aq = Now()
+        regs_now = Now()
         ' This busy wait keeps the UI thread spinning until interval milliseconds have passed
-        ' since t, so the form does not repaint or take clicks during the announcement.
-        Do While aq.Subtract(t).TotalMilliseconds < interval
-            aq = Now()
+        ' since regs_start, so the form does not repaint or take clicks during the announcement.
+        Do While regs_now.Subtract(regs_start).TotalMilliseconds < interval
+            regs_now = Now()
         Loop
-        t = Now()
+        regs_start = Now()
         txt = " * We are Currently on Round " + RoundNumber.ToString + " * "
         DapiSpeak(txt, 5000)
-        aq = Now()
-        Do While aq.Subtract(t).TotalMilliseconds < interval
-            aq = Now()
+        regs_now = Now()
+        Do While regs_now.Subtract(regs_start).TotalMilliseconds < interval
+            regs_now = Now()
         Loop
-        t = Now()
+        regs_start = Now()
         txt = " * Register Your Bets Now If You Want To Play * "
         DapiSpeak(txt, 5000)
-        aq = Now()
-        Do While aq.Subtract(t).TotalMilliseconds < interval
-            aq = Now()
+        regs_now = Now()
+        Do While regs_now.Subtract(regs_start).TotalMilliseconds < interval
+            regs_now = Now()
         Loop
         Button_AskForRegs.Enabled = True
     End Sub
     ' Command to Say THe Bet Limits
     Private Sub Button_SayLimits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SayLimits.Click
         Button_SayLimits.Enabled = False
-        u = Now()
+        limits_start = Now()
         Dim txt As String = " * The Bet Limits Are As Follows (Min/Max)* "
         DapiSpeak(txt, 5000)
-        ar = Now()
-        Do While ar.Subtract(u).TotalMilliseconds < interval
-            ar = Now()
+        limits_now = Now()
+        Do While limits_now.Subtract(limits_start).TotalMilliseconds < interval
+            limits_now = Now()
         Loop
-        u = Now()
+        limits_start = Now()
         ' Values are wrapped in quotes and pairs are split by "/" so each min/max pair is spoken
         ' as one unit.
         txt = "Plain: '" + NUD_MinPlain.Value.ToString + "/" + NUD_MaxPlain.Value.ToString + "' - Split: '" + NUD_MinSplit.Value.ToString + "/" + NUD_MaxSplit.Value.ToString + "' - Corner: '" + NUD_MinCorner.Value.ToString + "/" + NUD_MaxCorner.Value.ToString + "' - Street: '" + NUD_MinStreet.Value.ToString + "/" + NUD_MaxStreet.Value.ToString + "' "
         DapiSpeak(txt, 5000)
-        ar = Now()
-        Do While ar.Subtract(u).TotalMilliseconds < interval
-            ar = Now()
+        limits_now = Now()
+        Do While limits_now.Subtract(limits_start).TotalMilliseconds < interval
+            limits_now = Now()
         Loop
-        u = Now()
+        limits_start = Now()
         txt = "Line: '" + NUD_MinLine.Value.ToString + "/" + NUD_MaxLine.Value.ToString + "' - 5-No: '" + NUD_Min5Number.Value.ToString + "/" + NUD_Max5Number.Value.ToString + "' - Doz/Col: '" + NUD_MinDozCol.Value.ToString + "/" + NUD_MaxDozCol.Value.ToString + "' - Simple: '" + NUD_MinSimple.Value.ToString + "/" + NUD_MaxSimple.Value.ToString + "' "
         DapiSpeak(txt, 5000)
-        ar = Now()
-        Do While ar.Subtract(u).TotalMilliseconds < interval
-            ar = Now()
+        limits_now = Now()
+        Do While limits_now.Subtract(limits_start).TotalMilliseconds < interval
+            limits_now = Now()
         Loop
-        u = Now()
+        limits_start = Now()
         ' A maximum of 0 means no limit, and it is spoken that way instead of as a number.
         If NUD_MaxBet.Value = 0 Then
             txt = " * There is No Maximum Bet Limit * "
@@ -195,11 +195,11 @@ Partial Public Class Form1
             txt = " * The Maximum Bet Limit is - " + NUD_MaxBet.Value.ToString + "* "
             DapiSpeak(txt, 5000)
         End If
-        ar = Now()
-        Do While ar.Subtract(u).TotalMilliseconds < interval
-            ar = Now()
+        limits_now = Now()
+        Do While limits_now.Subtract(limits_start).TotalMilliseconds < interval
+            limits_now = Now()
         Loop
-        u = Now()
+        limits_start = Now()
         ' As with the bet limit, 0 means there is no maximum payout.
         If NUD_MaxPayout.Value = 0 Then
             txt = " * There is No Maximum Payout * "
@@ -208,9 +208,9 @@ Partial Public Class Form1
             txt = " * The Maximum Payout is - " + NUD_MaxPayout.Value.ToString + "* "
             DapiSpeak(txt, 5000)
         End If
-        ar = Now()
-        Do While ar.Subtract(u).TotalMilliseconds < interval
-            ar = Now()
+        limits_now = Now()
+        Do While limits_now.Subtract(limits_start).TotalMilliseconds < interval
+            limits_now = Now()
         Loop
         Button_SayLimits.Enabled = True
     End Sub
@@ -223,35 +223,35 @@ Partial Public Class Form1
             ' Bets are read out while Button_NextRound is disabled or when All is set; otherwise
             ' only the winning bets of the last number are read.
             If Button_NextRound.Enabled = False Or All Then
-                v = Now()
+                bets_start = Now()
                 Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + "'s Bets are as Follows * "
                 DapiSpeak(txt, 5000)
-                at = Now()
-                Do While at.Subtract(v).TotalMilliseconds < interval
-                    at = Now()
+                bets_now = Now()
+                Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                    bets_now = Now()
                 Loop
                 Dim AI As Integer = 3
                 Dim Column As Integer
                 For Column = AI To ListView1.Columns.Count - 1
                     ' A subitem text of "0" means no bet on that spot, so it is not spoken.
                     If ListView1.Items(Index).SubItems.Item(Column).Text <> "0" Then
-                        v = Now()
+                        bets_start = Now()
                         ' Subitem columns start at 3 and map to RouletteCode(Column - 2), so
                         ' column 3 reads entry 1; RouletteCode must line up with the list columns.
                         txt = ListView1.Items(Index).SubItems.Item(Column).Text.ToString + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Column - 2)))
                         DapiSpeak(txt, 5000)
-                        at = Now()
-                        Do While at.Subtract(v).TotalMilliseconds < interval
-                            at = Now()
+                        bets_now = Now()
+                        Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                            bets_now = Now()
                         Loop
                     End If
                 Next Column
-                v = Now()
+                bets_start = Now()
                 txt = " * End Of List * "
                 DapiSpeak(txt, 5000)
-                at = Now()
-                Do While at.Subtract(v).TotalMilliseconds < interval
-                    at = Now()
+                bets_now = Now()
+                Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                    bets_now = Now()
                 Loop
             Else
                 ' With no winning number above 0 nothing is spoken and no message is shown.
@@ -276,12 +276,12 @@ Partial Public Class Form1
                             Pos = Pos + 1
                             CodeIndex = CodeIndex + 1
                         Next
-                        v = Now()
+                        bets_start = Now()
                         Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + "'s Winning Bets were as Follows * "
                         DapiSpeak(txt, 5000)
-                        at = Now()
-                        Do While at.Subtract(v).TotalMilliseconds < interval
-                            at = Now()
+                        bets_now = Now()
+                        Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                            bets_now = Now()
                         Loop
                         Dim AI As Integer = 3
                         For Pos = AI To ListView1.Columns.Count - 1
@@ -291,23 +291,23 @@ Partial Public Class Form1
                             ' A bet is read only if it is not 0 and its code is among this
                             ' number's winning codes.
                             If Value <> 0 And Array.IndexOf(WinningBetCode, RouletteCode.GetValue(Pos - 2)) > -1 Then
-                                v = Now()
+                                bets_start = Now()
                                 ' The amount spoken is the stake times PayOut for the bet type in
                                 ' RouletteCodeType: a 10 bet with a PayOut of 35 is spoken as 350.
                                 txt = ListView1.Items(Index).SubItems.Item(Pos).Text.ToString + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Pos - 2))) + " - Winning " + (Value * PayOut(CStr(RouletteCodeType.GetValue(Pos - 2)))).ToString()
                                 DapiSpeak(txt, 5000)
-                                at = Now()
-                                Do While at.Subtract(v).TotalMilliseconds < interval
-                                    at = Now()
+                                bets_now = Now()
+                                Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                                    bets_now = Now()
                                 Loop
                             End If
                         Next Pos
-                        v = Now()
+                        bets_start = Now()
                         txt = " * End Of List * "
                         DapiSpeak(txt, 5000)
-                        at = Now()
-                        Do While at.Subtract(v).TotalMilliseconds < interval
-                            at = Now()
+                        bets_now = Now()
+                        Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
+                            bets_now = Now()
                         Loop
                     Else
                         MsgBox("Error " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + " Did not Win anything this round", MsgBoxStyle.OkOnly)
