@@ -11,19 +11,19 @@ Partial Public Class Form1
         If CheckedListBox1.CheckedItems.Count > 0 Then
             ' Static keeps the variable between calls, but it is reset to Now before every use, so
             ' no state carries over.
-            Static Timer1 As Date
-            Timer1 = Now
+            Static start_time As Date
+            start_time = Now
 
             DapiSpeak("Checking Who Still needs to Send in a Number", 5000)
 
-            Static Timer3 As Date
-            Timer3 = Now
-            Dim Timer2 As TimeSpan = Timer3.Subtract(Timer1)
+            Static new_time As Date
+            new_time = Now
+            Dim elapsed As TimeSpan = new_time.Subtract(start_time)
             ' This busy wait blocks the message loop, so the form does not repaint or respond
             ' until it ends.
-            While Timer2.TotalMilliseconds < interval
-                Timer3 = Now
-                Timer2 = Timer3.Subtract(Timer1)
+            While elapsed.TotalMilliseconds < interval
+                new_time = Now
+                elapsed = new_time.Subtract(start_time)
             End While
 
             Do Until k = CheckedListBox1.Items.Count
@@ -34,21 +34,21 @@ Partial Public Class Form1
                         ' Set when at least one player was listed, so the closing line can say
                         ' "End Of List" instead of "everyone has sent".
                         kk = 1
-                        Timer1 = Now
+                        start_time = Now
                         Dim Areadtxt As String = ReturnAvieName(CheckedListBox1.Items(k))
                         DapiSpeak(Areadtxt, 5000)
-                        Timer3 = Now
-                        Timer2 = Timer3.Subtract(Timer1)
-                        While Timer2.TotalMilliseconds < interval
-                            Timer3 = Now
-                            Timer2 = Timer3.Subtract(Timer1)
+                        new_time = Now
+                        elapsed = new_time.Subtract(start_time)
+                        While elapsed.TotalMilliseconds < interval
+                            new_time = Now
+                            elapsed = new_time.Subtract(start_time)
                         End While
                     End If
                 End If
                 k = k + 1
             Loop
 
-            Timer1 = Now
+            start_time = Now
             If kk > 0 Then
 
                 DapiSpeak(" ++ End Of List ++ ", 5000)
@@ -58,11 +58,11 @@ Partial Public Class Form1
             End If
 
 
-            Timer3 = Now
-            Timer2 = Timer3.Subtract(Timer1)
-            While Timer2.TotalMilliseconds < interval
-                Timer3 = Now
-                Timer2 = Timer3.Subtract(Timer1)
+            new_time = Now
+            elapsed = new_time.Subtract(start_time)
+            While elapsed.TotalMilliseconds < interval
+                new_time = Now
+                elapsed = new_time.Subtract(start_time)
             End While
         Else
             MsgBox("No Selected Avatars - Everyone can answer")
@@ -97,17 +97,17 @@ Partial Public Class Form1
                 If CheckedListBox1.GetItemCheckState(k) = CheckState.Checked Then
                     If Array.IndexOf(RoundNames, ReturnAvieName(CheckedListBox1.Items(k))) = -1 Then
                         kk = 1
-                        Static Timer10 As Date
-                        Timer10 = Now
+                        Static start_time As Date
+                        start_time = Now
                         ' One ESP goes to each checked player who is still missing, with an
                         ' interval wait after each one.
                         DapiESP(ReturnAvieName(CheckedListBox1.Items(k)), "TieBreaker - Please ESP me a Number between 1 & 100", 5000)
-                        Static Timer30 As Date
-                        Timer30 = Now
-                        Dim Timer20 As TimeSpan = Timer30.Subtract(Timer10)
-                        While Timer20.TotalMilliseconds < interval
-                            Timer30 = Now
-                            Timer20 = Timer30.Subtract(Timer10)
+                        Static new_time As Date
+                        new_time = Now
+                        Dim elapsed As TimeSpan = new_time.Subtract(start_time)
+                        While elapsed.TotalMilliseconds < interval
+                            new_time = Now
+                            elapsed = new_time.Subtract(start_time)
                         End While
                     End If
                 End If
@@ -144,16 +144,16 @@ Partial Public Class Form1
         Dim kk As Integer
         Dim AvieCode As String
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            Static Timer1 As Date
-            Timer1 = Now
+            Static start_time As Date
+            start_time = Now
 
             DapiSpeak("Checking Who Hasn't Sent in a Number & AutoGenerating", 5000)
-            Static Timer3 As Date
-            Timer3 = Now
-            Dim Timer2 As TimeSpan = Timer3.Subtract(Timer1)
-            While Timer2.TotalMilliseconds < interval
-                Timer3 = Now
-                Timer2 = Timer3.Subtract(Timer1)
+            Static new_time As Date
+            new_time = Now
+            Dim elapsed As TimeSpan = new_time.Subtract(start_time)
+            While elapsed.TotalMilliseconds < interval
+                new_time = Now
+                elapsed = new_time.Subtract(start_time)
             End While
 
             Do Until k = CheckedListBox1.Items.Count
@@ -161,33 +161,33 @@ Partial Public Class Form1
                     AvieCode = ReturnAvieName(CheckedListBox1.Items(k))
                     If Array.IndexOf(RoundNames, AvieCode) = -1 Then
                         kk = 1
-                        Timer1 = Now
+                        start_time = Now
                         ' The number is stored before it is announced, so the announcement
                         ' describes a pick that is already recorded.
                         AutoGenPic(AvieCode)
                         DapiSpeak(AvieCode + " Has not answered and a Number has been randomly picked for them", 5000)
-                        Timer3 = Now
-                        Timer2 = Timer3.Subtract(Timer1)
-                        While Timer2.TotalMilliseconds < interval
-                            Timer3 = Now
-                            Timer2 = Timer3.Subtract(Timer1)
+                        new_time = Now
+                        elapsed = new_time.Subtract(start_time)
+                        While elapsed.TotalMilliseconds < interval
+                            new_time = Now
+                            elapsed = new_time.Subtract(start_time)
                         End While
                     End If
                 End If
                 k = k + 1
             Loop
 
-            Timer1 = Now
+            start_time = Now
             If kk > 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             Else
                 DapiSpeak("Everyone has Already Sent in a Number", 5000)
             End If
-            Timer3 = Now
-            Timer2 = Timer3.Subtract(Timer1)
-            While Timer2.TotalMilliseconds < interval
-                Timer3 = Now
-                Timer2 = Timer3.Subtract(Timer1)
+            new_time = Now
+            elapsed = new_time.Subtract(start_time)
+            While elapsed.TotalMilliseconds < interval
+                new_time = Now
+                elapsed = new_time.Subtract(start_time)
             End While
         Else
             MsgBox("No Selected Avatars - Everyone can answer")
@@ -273,36 +273,36 @@ Partial Public Class Form1
         RoundNumber = RoundNumber + 1
         StatusBar1.Panels(1).Text = RoundNumber.ToString
 
-        Static Timer1 As Date
-        Timer1 = Now
+        Static start_time As Date
+        start_time = Now
 
         DapiSpeak(" * Starting Round " + RoundNumber.ToString + " * ", 5000)
 
-        Static Timer3 As Date
-        Timer3 = Now
-        Dim Timer2 As TimeSpan = Timer3.Subtract(Timer1)
-        While Timer2.TotalMilliseconds < interval
-            Timer3 = Now
-            Timer2 = Timer3.Subtract(Timer1)
+        Static new_time As Date
+        new_time = Now
+        Dim elapsed As TimeSpan = new_time.Subtract(start_time)
+        While elapsed.TotalMilliseconds < interval
+            new_time = Now
+            elapsed = new_time.Subtract(start_time)
         End While
 
-        Timer1 = Now
+        start_time = Now
 
         DapiSpeak("*** Starting New Roulette Game ***", 5000)
-        Timer3 = Now
-        Timer2 = Timer3.Subtract(Timer1)
-        While Timer2.TotalMilliseconds < interval
-            Timer3 = Now
-            Timer2 = Timer3.Subtract(Timer1)
+        new_time = Now
+        elapsed = new_time.Subtract(start_time)
+        While elapsed.TotalMilliseconds < interval
+            new_time = Now
+            elapsed = new_time.Subtract(start_time)
         End While
 
-        Timer1 = Now
+        start_time = Now
         DapiSpeak(" * Register Your Bets Now If You Want To Play * ", 5000)
-        Timer3 = Now
-        Timer2 = Timer3.Subtract(Timer1)
-        While Timer2.TotalMilliseconds < interval
-            Timer3 = Now
-            Timer2 = Timer3.Subtract(Timer1)
+        new_time = Now
+        elapsed = new_time.Subtract(start_time)
+        While elapsed.TotalMilliseconds < interval
+            new_time = Now
+            elapsed = new_time.Subtract(start_time)
         End While
         ' Panel 11 is set before the table is trimmed, so it shows the player count from the round
         ' that just ended.
