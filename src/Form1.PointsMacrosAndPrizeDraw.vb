@@ -249,8 +249,8 @@ Partial Public Class Form1
             tb_pointsmanual.Clear()
             ' Clearing the round arrays after the merge means a second move cannot add the
             ' same round points again.
-            Array.Clear(myarround, 0, Me.myarround.Length)
-            Array.Clear(myarround2, 0, Me.myarround2.Length)
+            Array.Clear(myarround, 0, myarround.Length)
+            Array.Clear(myarround2, 0, myarround2.Length)
             ReSort_Points()
         End If
     End Function
@@ -334,8 +334,8 @@ Partial Public Class Form1
 
             Next
             tb_pointsmanual.Clear()
-            Array.Clear(myarrday, 0, Me.myarrday.Length)
-            Array.Clear(myarrday2, 0, Me.myarrday2.Length)
+            Array.Clear(myarrday, 0, myarrday.Length)
+            Array.Clear(myarrday2, 0, myarrday2.Length)
             ReSort_Points()
         End If
     End Function
@@ -444,32 +444,32 @@ Partial Public Class Form1
         Dim u As String
         u = "0"
         Dim myfilestream As FileStream
-        Dim socketData As String
+        Dim macroData As String
 
 
         While i < MacroArray.Length
 
             ' The file layout is "@~@n@~@" before each slot's text, then one closing marker
             ' carrying the slot count. Example with 2 slots: "@~@0@~@A@~@1@~@B@~@2@~@".
-            socketData = socketData + Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
+            macroData = macroData + Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
 
             If MacroArray.GetValue(i) <> Nothing Then
-                socketData = socketData + MacroArray.GetValue(i)
+                macroData = macroData + MacroArray.GetValue(i)
             Else
                 ' Empty slots are written as "Macro n", so after a reload they come back as
                 ' that text rather than as empty.
-                socketData = socketData + "Macro " & u
+                macroData = macroData + "Macro " & u
             End If
             i = i + 1
             u = i
         End While
         u = i
-        socketData = socketData + Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
+        macroData = macroData + Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
         ' FileMode.Create replaces any existing file, so every save rewrites all macros at
         ' once.
         myfilestream = New FileStream(filename, FileMode.Create)
         Dim mywriter As StreamWriter = New StreamWriter(myfilestream)
-        mywriter.WriteLine(socketData.ToString)
+        mywriter.WriteLine(macroData)
         mywriter.Close()
         myfilestream.Close()
 
@@ -483,20 +483,20 @@ Partial Public Class Form1
         Dim ipos1, opos1, ipos2 As Integer
         ipos1 = 1
         Dim myfilestream As FileStream
-        Dim myreader As String
+        Dim mytext As String
         Dim mymarker As String
 
         myfilestream = New FileStream(filename, FileMode.Open)
-        Dim mywriter As StreamReader = New StreamReader(myfilestream)
-        myreader = mywriter.ReadToEnd
-        mywriter.Close()
+        Dim myreader As StreamReader = New StreamReader(myfilestream)
+        mytext = myreader.ReadToEnd
+        myreader.Close()
         myfilestream.Close()
 
         mymarker = Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
         ' Loading needs the markers 0 to MacroArray.Length in order, exactly as
         ' SaveMacrostofile writes them. A macro text that itself holds the marker sequence
         ' would split at the wrong place.
-        opos1 = InStr(ipos1, myreader, mymarker, 0)
+        opos1 = InStr(ipos1, mytext, mymarker, 0)
         ipos2 = mymarker.Length
 
         While i < MacroArray.Length
@@ -504,7 +504,7 @@ Partial Public Class Form1
             ' Each macro slot lies between its own marker and the next one. ipos2 is the
             ' length of the marker in front of the slot. Example: with "@~@0@~@A@~@1@~@B",
             ' ipos1 = 1, opos1 = 9 and ipos2 = 7, which gives Mid(…, 8, 1) = "A".
-            MacroArray.SetValue(Mid(myreader, ipos1 + ipos2, (opos1 - ipos1) - ipos2), i)
+            MacroArray.SetValue(Mid(mytext, ipos1 + ipos2, (opos1 - ipos1) - ipos2), i)
             i = i + 1
             inext = i + 1
             u = inext
@@ -513,7 +513,7 @@ Partial Public Class Form1
             ipos2 = mymarker.Length
             mymarker = Chr(64) + Chr(126) + Chr(64) + u + Chr(64) + Chr(126) + Chr(64)
             ipos1 = opos1
-            opos1 = InStr(ipos1, myreader, mymarker, 0)
+            opos1 = InStr(ipos1, mytext, mymarker, 0)
         End While
         ' After a load, the editor shows slot 1, matching the first macro button.
         NumericUpDown2.Value = 1
@@ -623,10 +623,8 @@ Partial Public Class Form1
             If iSpeaking = 0 Then
                 If MsgBox("All current Players have been called" & vbLf & "Do you wish to Reset ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     mystartt = Now
-                    Array.Clear(AlreadyWon, 0, Me.AlreadyWon.Length)
-                    Dim zxzx As String
-                    zxzx = "Everyone Called, Resetting List"
-                    DapiSpeak(zxzx, 5000)
+                    Array.Clear(AlreadyWon, 0, AlreadyWon.Length)
+                    DapiSpeak("Everyone Called, Resetting List", 5000)
                     iSpeaking = 1
 
                     myend = Now
