@@ -17,8 +17,8 @@ Partial Public Class Form1
         Else
             RichTextBox1.Clear()
             ' Buffer of 32678 null characters that receives the grabbed chat text.
-            Dim mystring As Object = New String(ChrW(0), 32678)
-            RichTextBox1.Text = DapiGetText(mystring, Len(mystring), 5000)
+            Dim TextBuffer As Object = New String(ChrW(0), 32678)
+            RichTextBox1.Text = DapiGetText(TextBuffer, Len(TextBuffer), 5000)
             ' Fewer than 5 characters counts as a timeout. Answering Yes runs the whole function
             ' again.
             If RichTextBox1.TextLength < 5 Then

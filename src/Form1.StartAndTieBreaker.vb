@@ -10,7 +10,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Function Start(ByVal Recovering As Integer)
         Button_Recover.Enabled = False
-        Dim RetString
         'Check to see if Dapi Is active
         If DapiIsVZThere() = False Then
             ' Both buttons are turned back on so the host can retry once the chat client is
@@ -18,13 +17,13 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
             Button_Start.Enabled = True
             Button_Recover.Enabled = True
-            Return RetString
+            Return Nothing
         End If
         Dim elapsed As New TimeSpan
         Static start_time, new_time As Date
-        Dim ErrCode, P, Pt, TextSize, PtNew, PtOld As Integer
+        Dim ErrCode, P, Pt, PtNew, PtOld As Integer
         Dim Stringd As String
-        Dim Stringtemp As Object
+        Dim TextBuffer As Object
         ErrCode = 0
         ' This exact banner is searched for in the chat text below, so any change here also
         ' changes what the name search looks for.
@@ -54,8 +53,8 @@ Partial Public Class Form1
         While (hostname = "Unknown") And (ErrCode = 0) And (elapsed.TotalSeconds < 10)
             RichTextBox1.Clear()
             ' A zero-filled buffer for DapiGetText, passed together with its length.
-            Stringtemp = New String(Chr(0), 32678)
-            RichTextBox1.Text = DapiGetText(Stringtemp, Len(Stringtemp), 5000)
+            TextBuffer = New String(Chr(0), 32678)
+            RichTextBox1.Text = DapiGetText(TextBuffer, Len(TextBuffer), 5000)
             ' Fewer than 5 characters counts as no text yet, so reading is retried. ErrCode
             ' becomes 1 if the client goes away or 10 seconds pass.
             While (RichTextBox1.TextLength < 5) And (ErrCode = 0)
@@ -64,7 +63,7 @@ Partial Public Class Form1
                     MsgBox("VZones is not running")
                     ErrCode = 1
                 Else
-                    RichTextBox1.Text = DapiGetText(Stringtemp, Len(Stringtemp), 5000)
+                    RichTextBox1.Text = DapiGetText(TextBuffer, Len(TextBuffer), 5000)
                 End If
                 new_time = Now
                 elapsed = new_time.Subtract(start_time)
@@ -140,7 +139,7 @@ Partial Public Class Form1
             Button_Start.Enabled = True
             Button_Recover.Enabled = True
         End If
-        Return RetString
+        Return Nothing
     End Function
 
     Private Sub Button_GetBets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetBets.Click
@@ -236,17 +235,15 @@ Partial Public Class Form1
 
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
         Dim TB_Index As Integer
-        Dim StringTemp As String
         TB_Index = Convert.ToInt32(NumericUpDown2.Value)
-        StringTemp = TB_Index
         ' The spinner value is used directly as the index into MacroArray.
         RichTextBox2.Text = MacroArray.GetValue(TB_Index)
-        GroupBox_Macro.Text = "Macro " & StringTemp
+        GroupBox_Macro.Text = "Macro " & TB_Index
     End Sub
 
     Private Sub Button_TieBreaker_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_TieBreaker.Click
         Dim x As Integer
-        Dim StringTemp, StringTemp2 As String
+        Dim StringTemp2 As String
         Button_TieBreaker.Enabled = False
         GB_TieBreaker.BringToFront()
         GB_TieBreaker.Enabled = True
@@ -331,13 +328,13 @@ Partial Public Class Form1
         Array.Clear(GetText, 0, GetText.Length)
         Array.Clear(GetTextPick, 0, GetTextPick.Length)
 
-        Dim Index, Section, PtOld, PtNew, Sect, SndStart, AddToArray, Number, TBPos As Integer
-        Dim RetString, Holder As String
+        Dim Index, Section, PtOld, PtNew, Sect, AddToArray, Number, TBPos As Integer
+        Dim Holder As String
         Dim elapsed As New TimeSpan
         Static start_time, new_time As Date
-        Dim SoundBuffer As Object = New String(Chr(0), 32678)
+        Dim TextBuffer As Object = New String(Chr(0), 32678)
 
-        RichTextBox1.Text = DapiGetText(SoundBuffer, Len(SoundBuffer), 1500)
+        RichTextBox1.Text = DapiGetText(TextBuffer, Len(TextBuffer), 1500)
         Dim Stringtemp As String
         If RichTextBox1.TextLength < 5 Then
             MsgBox("DapiTimeOut... Please Try again")
@@ -481,7 +478,7 @@ Partial Public Class Form1
 
     Private Function RemoveLetters(ByVal word As String)
         Dim X, Y As Integer
-        Dim Stringtemp, Stringh As String
+        Dim Stringh As String
         For X = 1 To word.Length
             Y = Asc(Mid(word, X, 1))
             If (Y > 47) And (Y < 58) Then
@@ -590,7 +587,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Function WhoCan(ByVal EndList As Integer)
         Dim I As Integer
-        Dim retval As String
         GB_TieBreaker.Enabled = False
         Dim Stringtemp As String
         Dim elapsed As New TimeSpan

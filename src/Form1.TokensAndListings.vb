@@ -10,7 +10,7 @@ Partial Public Class Form1
 
     Private Sub Button_GetTokens_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetTokens.Click
         Dim ThereIsVZ As Boolean
-        Dim LatestChatText As String
+        Dim TextBuffer As String
         Dim Pos As Integer
         Dim Amount As Integer
         Dim brack As Integer
@@ -20,12 +20,12 @@ Partial Public Class Form1
         Me.Enabled = False
         RichTextBox1.Clear()
         ' The buffer's length is passed along with it as the size available for chat text.
-        LatestChatText = New String(Chr(0), 32678)
+        TextBuffer = New String(Chr(0), 32678)
         ThereIsVZ = DapiIsVZThere()
         If ThereIsVZ = False Then
             MsgBox("VZones is not running")
         Else
-            RichTextBox1.Text = DapiGetText(LatestChatText, Len(LatestChatText), 5000)
+            RichTextBox1.Text = DapiGetText(TextBuffer, Len(TextBuffer), 5000)
             ' The search includes the preceding line feed, so a transfer on the very first line of
             ' the text is not found.
             Pos = InStr(RichTextBox1.Text, (ControlChars.Lf + "<system>: You've received"))
