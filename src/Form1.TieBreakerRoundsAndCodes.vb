@@ -35,8 +35,7 @@ Partial Public Class Form1
                         ' "End Of List" instead of "everyone has sent".
                         kk = 1
                         start_time = Now
-                        Dim Areadtxt As String = ReturnAvieName(CheckedListBox1.Items(k))
-                        DapiSpeak(Areadtxt, 5000)
+                        DapiSpeak(ReturnAvieName(CheckedListBox1.Items(k)), 5000)
                         new_time = Now
                         elapsed = new_time.Subtract(start_time)
                         While elapsed.TotalMilliseconds < interval
@@ -132,9 +131,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function ReturnAvieName(ByVal aviename As String)
         Dim pos As Integer = InStr(aviename, " - ")
-        Dim ReturnName As String = Mid(aviename, pos + 3)
-        ReturnAvieName = ReturnName
-        Return ReturnAvieName
+        Return Mid(aviename, pos + 3)
     End Function
 
     Private Sub MI_AutoFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_AutoFill.Click
@@ -142,7 +139,7 @@ Partial Public Class Form1
         GB_TieBreaker.Enabled = False
         Dim k As Integer
         Dim kk As Integer
-        Dim AvieCode As String
+        Dim AvieName As String
         If CheckedListBox1.CheckedItems.Count > 0 Then
             Static start_time As Date
             start_time = Now
@@ -158,14 +155,14 @@ Partial Public Class Form1
 
             Do Until k = CheckedListBox1.Items.Count
                 If CheckedListBox1.GetItemCheckState(k) = CheckState.Checked Then
-                    AvieCode = ReturnAvieName(CheckedListBox1.Items(k))
-                    If Array.IndexOf(RoundNames, AvieCode) = -1 Then
+                    AvieName = ReturnAvieName(CheckedListBox1.Items(k))
+                    If Array.IndexOf(RoundNames, AvieName) = -1 Then
                         kk = 1
                         start_time = Now
                         ' The number is stored before it is announced, so the announcement
                         ' describes a pick that is already recorded.
-                        AutoGenPic(AvieCode)
-                        DapiSpeak(AvieCode + " Has not answered and a Number has been randomly picked for them", 5000)
+                        AutoGenPic(AvieName)
+                        DapiSpeak(AvieName + " Has not answered and a Number has been randomly picked for them", 5000)
                         new_time = Now
                         elapsed = new_time.Subtract(start_time)
                         While elapsed.TotalMilliseconds < interval
@@ -198,11 +195,11 @@ Partial Public Class Form1
         Array.Sort(RoundNames, RoundPick)
         RTB_TieBreaker.Clear()
         k = 0
-        Dim sort As String
+        Dim entrant As String
         Do Until k = RoundNames.Length
             If RoundNames.GetValue(k) <> Nothing Then
-                sort = RoundNames.GetValue(k)
-                RTB_TieBreaker.AppendText(sort + " - ")
+                entrant = RoundNames.GetValue(k)
+                RTB_TieBreaker.AppendText(entrant + " - ")
                 RTB_TieBreaker.AppendText(RoundPick.GetValue(k))
                 RTB_TieBreaker.AppendText(ControlChars.NewLine)
             End If
@@ -221,21 +218,21 @@ Partial Public Class Form1
     ''' as taken.
     ''' </summary>
     Private Function AutoGenPic(ByVal Avie As String)
-        Dim avniquestring As Integer
-        Dim avnoconflict As Integer
+        Dim uniquenumber As Integer
+        Dim freeslot As Integer
         Dim myrandgen As New Random
         'generate first number
-        avniquestring = myrandgen.Next(1, 101)
+        uniquenumber = myrandgen.Next(1, 101)
         'test if it matches any existing numbers
-        Do While Array.IndexOf(RoundPick, avniquestring) > -1
+        Do While Array.IndexOf(RoundPick, uniquenumber) > -1
             'if it does then roll the numbers again
-            avniquestring = myrandgen.Next(1, 101)
+            uniquenumber = myrandgen.Next(1, 101)
         Loop
         'find the first free slot in the names array
-        avnoconflict = Array.IndexOf(RoundNames, Nothing)
+        freeslot = Array.IndexOf(RoundNames, Nothing)
 
-        RoundNames.SetValue(Avie, avnoconflict)
-        RoundPick.SetValue(avniquestring, avnoconflict)
+        RoundNames.SetValue(Avie, freeslot)
+        RoundPick.SetValue(uniquenumber, freeslot)
 
 
     End Function
@@ -319,7 +316,7 @@ Partial Public Class Form1
             Array.Clear(myarround, 0, myarround.Length)
             Array.Clear(myarround2, 0, myarround2.Length)
             ReSort_Points()
-            Dim i, j, cc As Integer
+            Dim i, j As Integer
             ' The upper bound of a For loop is evaluated only once. The i < Count guard stops the
             ' loop from indexing past rows that were removed, and i = i - 1 makes the next pass
             ' revisit the row that moved up into slot i.
@@ -341,19 +338,19 @@ Partial Public Class Form1
         If RB_FreeMode.Checked = True Then
             StatusBar1.Panels(6).Text = ListView1.Items.Count
         Else
-            Dim card As Integer
-            Dim cap As Integer
+            Dim PlayersThatBet As Integer
+            Dim PlayersWithTokens As Integer
             ' Counts rows with a non-zero bet total (column 1) and rows with tokens (column 2).
             For cc = 0 To ListView1.Items.Count - 1
                 If ListView1.Items.Item(cc).SubItems(1).Text <> "0" Then
-                    card = card + 1
+                    PlayersThatBet = PlayersThatBet + 1
                 End If
                 If ListView1.Items.Item(cc).SubItems(2).Text <> "0" Then
-                    cap = cap + 1
+                    PlayersWithTokens = PlayersWithTokens + 1
                 End If
             Next
-            StatusBar1.Panels(4).Text = cap
-            StatusBar1.Panels(6).Text = card
+            StatusBar1.Panels(4).Text = PlayersWithTokens
+            StatusBar1.Panels(6).Text = PlayersThatBet
             StatusBar1.Panels(8).Text = ListView1.Items.Count
         End If
     End Sub
@@ -369,7 +366,7 @@ Partial Public Class Form1
         playerindex = AvieIndex(avie)
         If playerindex > -1 Then
             currentamt = ListView1.Items.Item(playerindex).SubItems(2).Text
-            bet = CInt(bet) + currentamt
+            bet = bet + currentamt
             ListView1.Items.Item(playerindex).SubItems(2).Text = CStr(bet)
         Else ' add new player
             ListView1.Items.Add(avie)
@@ -434,14 +431,14 @@ Partial Public Class Form1
     Private Function AvieIndex(ByVal Avie As String)
 
         Dim i As Integer
-        Dim temparray As String
+        Dim rowtext As String
         Dim returnvalue As Integer = -1
 
         For i = 0 To ListView1.Items.Count - 1
-            temparray = ListView1.Items.Item(i).Text
+            rowtext = ListView1.Items.Item(i).Text
 
 
-            If temparray = Avie Then
+            If rowtext = Avie Then
                 returnvalue = i
                 ' Moving i past the end stops the loop at the first match.
                 i = ListView1.Items.Count
@@ -497,9 +494,9 @@ Partial Public Class Form1
         RouletteCode.SetValue("BL", 36)
         RouletteCode.SetValue("BM", 37)
         RouletteCode.SetValue("BN", 38)
-        Dim xxx As Integer
-        For xxx = 1 To 38
-            RouletteCodeType.SetValue("Plain", xxx)
+        Dim index As Integer
+        For index = 1 To 38
+            RouletteCodeType.SetValue("Plain", index)
         Next
 
 
@@ -562,8 +559,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("DV", 94)
         RouletteCode.SetValue("DW", 95)
         RouletteCode.SetValue("DX", 96)
-        For xxx = 39 To 96
-            RouletteCodeType.SetValue("Split", xxx)
+        For index = 39 To 96
+            RouletteCodeType.SetValue("Split", index)
         Next
 
         'Corners
@@ -589,8 +586,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("ET", 116)
         RouletteCode.SetValue("EU", 117)
         RouletteCode.SetValue("EV", 118)
-        For xxx = 97 To 118
-            RouletteCodeType.SetValue("Corner", xxx)
+        For index = 97 To 118
+            RouletteCodeType.SetValue("Corner", index)
         Next
 
         'Streets
@@ -606,8 +603,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("FH", 128)
         RouletteCode.SetValue("FI", 129)
         RouletteCode.SetValue("FJ", 130)
-        For xxx = 119 To 130
-            RouletteCodeType.SetValue("Street", xxx)
+        For index = 119 To 130
+            RouletteCodeType.SetValue("Street", index)
         Next
 
         'Lines
@@ -622,8 +619,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("FS", 139)
         RouletteCode.SetValue("FT", 140)
         RouletteCode.SetValue("FU", 141)
-        For xxx = 131 To 141
-            RouletteCodeType.SetValue("Line", xxx)
+        For index = 131 To 141
+            RouletteCodeType.SetValue("Line", index)
         Next
 
         '5-Number
@@ -638,8 +635,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("GB", 146)
         RouletteCode.SetValue("GC", 147)
         RouletteCode.SetValue("GD", 148)
-        For xxx = 143 To 148
-            RouletteCodeType.SetValue("ColDoz", xxx)
+        For index = 143 To 148
+            RouletteCodeType.SetValue("ColDoz", index)
         Next
 
         'simple bets 
@@ -649,8 +646,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("GH", 152)
         RouletteCode.SetValue("GI", 153)
         RouletteCode.SetValue("GJ", 154)
-        For xxx = 149 To 154
-            RouletteCodeType.SetValue("Simple", xxx)
+        For index = 149 To 154
+            RouletteCodeType.SetValue("Simple", index)
         Next
 
         ' Codes 155 to 158 come after the simple bets but are still typed as Split.
@@ -658,8 +655,8 @@ Partial Public Class Form1
         RouletteCode.SetValue("GL", 156)
         RouletteCode.SetValue("GM", 157)
         RouletteCode.SetValue("GN", 158)
-        For xxx = 155 To 158
-            RouletteCodeType.SetValue("Split", xxx)
+        For index = 155 To 158
+            RouletteCodeType.SetValue("Split", index)
         Next
 
     End Function
