@@ -36,7 +36,7 @@ Partial Public Class Form1
                 Loop Until myint = 0
                 Dim myplayer As String
                 Do While mypos < RichTextBox1.TextLength And mypos > 0
-                    Dim myplayer2 As Integer
+                    Dim myamount As Integer
                     Dim myint2 As Integer
                     myint = InStr(mypos, RichTextBox1.Text, vbLf & "ESP from ")
                     If myint > 0 Then
@@ -58,12 +58,12 @@ Partial Public Class Form1
                             ' later, and no spaces. For "XXX:25:..." myindexer is 7 and the amount
                             ' text is "25".
                             If Mid(mystring2, 4, 1) = ":" And myindexer > 0 And InStr(mystring2, " ") = 0 Then
-                                Integer.TryParse(RemoveLetters(Mid(mystring2, 5, myindexer - 5)), myplayer2)
+                                Integer.TryParse(RemoveLetters(Mid(mystring2, 5, myindexer - 5)), myamount)
                                 ' Comparing the parsed number with its own text rejects amounts
                                 ' such as "025", or too large for an Integer (parsed as 0), that
                                 ' would not print back identically.
-                                If RemoveLetters(Mid(mystring2, myindexer)) = 0 And myplayer2.ToString = Mid(mystring2, 5, myindexer - 5) Then
-                                    AddRegBetString(myplayer, myplayer2, Mid(mystring2, myindexer + 1))
+                                If RemoveLetters(Mid(mystring2, myindexer)) = 0 And myamount.ToString = Mid(mystring2, 5, myindexer - 5) Then
+                                    AddRegBetString(myplayer, myamount, Mid(mystring2, myindexer + 1))
                                 End If
                             End If
                         End If
@@ -73,26 +73,23 @@ Partial Public Class Form1
                 Loop
             End If
         End If
-        With Button_SpinWheel
-            mypos = 0
-            .Enabled = False
-        End With
+        Button_SpinWheel.Enabled = False
         ' The list is sorted and backed up before players are counted.
         ListView1.Sort()
         RunBackUp()
         If RB_FreeMode.Checked Then
             StatusBar1.Panels.Item(6).Text = ListView1.Items.Count.ToString
         Else
-            ' zz counts rows with a non-zero column 1 and zz2 rows with a non-zero column 2.
-            ' Panels 4, 6 and 8 must exist.
-            Dim zz As Integer = 0
-            Dim zz2 As Integer = 0
+            ' PlayersThatBet counts rows with a non-zero column 1 and PlayersWithTokens rows with a
+            ' non-zero column 2. Panels 4, 6 and 8 must exist.
+            Dim PlayersThatBet As Integer = 0
+            Dim PlayersWithTokens As Integer = 0
             For myint = 0 To ListView1.Items.Count - 1
-                If ListView1.Items.Item(myint).SubItems.Item(1).Text <> "0" Then zz += 1
-                If ListView1.Items.Item(myint).SubItems.Item(2).Text <> "0" Then zz2 += 1
+                If ListView1.Items.Item(myint).SubItems.Item(1).Text <> "0" Then PlayersThatBet += 1
+                If ListView1.Items.Item(myint).SubItems.Item(2).Text <> "0" Then PlayersWithTokens += 1
             Next
-            StatusBar1.Panels.Item(4).Text = zz2.ToString
-            StatusBar1.Panels.Item(6).Text = zz.ToString
+            StatusBar1.Panels.Item(4).Text = PlayersWithTokens.ToString
+            StatusBar1.Panels.Item(6).Text = PlayersThatBet.ToString
             StatusBar1.Panels.Item(8).Text = ListView1.Items.Count.ToString
         End If
     End Function
@@ -290,7 +287,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function AddScores(ByVal winningnumber As Integer)
         Dim tempbets As String = WinningBets(winningnumber)
-        Dim myint, myint2, myint3, newplayerpos, withdrawnumber, winningvalue As Integer
+        Dim myint, myint2, myint3, newplayerpos, betcolumn, winningvalue As Integer
         DapiSpeak(" * Dropping Ball Now, Where Will It Land ? * ", 5000)
         ' Each two-character code in the string names one winning bet spot. A one-character
         ' string, such as the " " returned for an unknown number, yields no pair and pays nothing.
@@ -299,7 +296,7 @@ Partial Public Class Form1
                     newplayerpos = Array.IndexOf(RouletteCode, Mid(tempbets, myint, 2))
                     ' Index n in RouletteCode maps to ListView subitem n + 2, the column holding
                     ' each player's stake on that spot.
-                    withdrawnumber = newplayerpos + 2
+                    betcolumn = newplayerpos + 2
                     winningvalue = PayOut(RouletteCodeType.GetValue(newplayerpos))
                     For myint2 = 0 To ListView1.Items.Count - 1
                         newplayerpos = Array.IndexOf(myarround, ListView1.Items.Item(myint2).SubItems(0).Text)
@@ -308,7 +305,7 @@ Partial Public Class Form1
                             newplayerpos = Array.IndexOf(myarround, Nothing)
                             myarround.SetValue(ListView1.Items.Item(myint2).SubItems(0).Text, newplayerpos)
                         End If
-                        myint3 = CInt(ListView1.Items.Item(myint2).SubItems(withdrawnumber).Text)
+                        myint3 = CInt(ListView1.Items.Item(myint2).SubItems(betcolumn).Text)
                         ' Winnings collect in myarround2 at the same index as the player's name in
                         ' myarround. For example, 5 on a Split adds 5 × 18 = 90.
                         myarround2.SetValue(myarround2.GetValue(newplayerpos) + (myint3 * winningvalue), newplayerpos)
