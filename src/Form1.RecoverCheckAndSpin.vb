@@ -123,7 +123,6 @@ Partial Public Class Form1
                     Button_LoadSettings.Enabled = True
                 Else
                     Button_NextRound.Enabled = False
-                    Button_NextRound.Enabled = False
                     Button_AskForRegs.Enabled = True
                     Button_GetBets.Enabled = True
                     Button_CheckBets.Enabled = True
@@ -198,7 +197,6 @@ Partial Public Class Form1
         Button_CheckBets.Enabled = False
         Button_Delete.Enabled = False
         Button_AskForRegs.Enabled = False
-        Button_CheckBets.Enabled = False
         Button_ListPlayers.Enabled = False
 
         'Extract Tokens from Account, if not stopped.
@@ -269,12 +267,12 @@ Partial Public Class Form1
         Dim i As Integer
         Dim curr_tokenbet As Integer
         Dim curr_status As String = True
-        Dim curr_total As Integer
+        Dim curr_tokens As Integer
         Dim curr_BetCode As Integer
-        Dim cig As String
-        Dim curentindb As Integer
+        Dim speech As String
+        Dim curr_low As Integer
         Dim test As Object
-        Dim curentinputb As Integer
+        Dim curr_high As Integer
         Dim ts As TimeSpan
 
         check_start = Now
@@ -312,11 +310,11 @@ Partial Public Class Form1
                 End If
             Next
             curr_tokenbet = ListView1.Items(i).SubItems(1).Text
-            curr_total = ListView1.Items(i).SubItems(2).Text
+            curr_tokens = ListView1.Items(i).SubItems(2).Text
             ' And binds tighter than Or, so this is three tests. Any bet outside its limit, or a
             ' total bet above a non-zero maximum, or in token mode a bet above the tokens held. A
             ' maximum of 0 means no maximum.
-            If (LB_TooLow.Items.Count() + LB_TooHigh.Items.Count()) <> 0 Or NUD_MaxBet.Value < curr_tokenbet And NUD_MaxBet.Value > 0 Or curr_tokenbet > curr_total And RB_TokenMode.Checked = True Then 'Not bet or too little or too iighI
+            If (LB_TooLow.Items.Count() + LB_TooHigh.Items.Count()) <> 0 Or NUD_MaxBet.Value < curr_tokenbet And NUD_MaxBet.Value > 0 Or curr_tokenbet > curr_tokens And RB_TokenMode.Checked = True Then 'Not bet or too little or too high
                 curr_status = False
                 check_start = Now
                 DapiSpeak(" - " & ListView1.Items(i).SubItems(0).Text & " - ", 5000)
@@ -325,25 +323,25 @@ Partial Public Class Form1
                     check_now = Now : ts = check_now.Subtract(check_start)
                 End While
                 If LB_TooLow.Items.Count <> 0 Then
-                    cig = "Your Bets are Too low in - "
-                    For curentindb = 0 To LB_TooLow.Items.Count - 1
-                        cig = cig + LB_TooLow.Items(curentindb) + ", "
+                    speech = "Your Bets are Too low in - "
+                    For curr_low = 0 To LB_TooLow.Items.Count - 1
+                        speech = speech + LB_TooLow.Items(curr_low) + ", "
                     Next
                     check_start = Now
                     ' Drops the trailing ", " left by the loop.
-                    DapiSpeak(Mid(cig, 1, cig.Length - 2), 5000)
+                    DapiSpeak(Mid(speech, 1, speech.Length - 2), 5000)
                     check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
                         check_now = Now : ts = check_now.Subtract(check_start)
                     End While
                 End If
                 If LB_TooHigh.Items.Count <> 0 Then
-                    cig = "Your Bets are Too High in - "
-                    For curentinputb = 0 To LB_TooHigh.Items.Count - 1
-                        cig = cig + LB_TooHigh.Items(curentinputb) + ", "
+                    speech = "Your Bets are Too High in - "
+                    For curr_high = 0 To LB_TooHigh.Items.Count - 1
+                        speech = speech + LB_TooHigh.Items(curr_high) + ", "
                     Next
                     check_start = Now
-                    DapiSpeak(Mid(cig, 1, cig.Length - 2), 5000)
+                    DapiSpeak(Mid(speech, 1, speech.Length - 2), 5000)
                     check_now = Now : ts = check_now.Subtract(check_start)
                     While (ts.TotalMilliseconds < interval)
                         check_now = Now : ts = check_now.Subtract(check_start)
@@ -358,16 +356,16 @@ Partial Public Class Form1
                     End While
                 End If
 
-                If curr_tokenbet > curr_total And RB_TokenMode.Checked = True Then
+                If curr_tokenbet > curr_tokens And RB_TokenMode.Checked = True Then
 
                     'say message
                     check_start = Now
                     ' "More" is added only when the player already holds tokens, e.g. bet 12 with
                     ' tokens 5 gives "You Need to Pay 7t More".
-                    If curr_total <> 0 Then
-                        DapiSpeak("You Need to Pay " + (curr_tokenbet - curr_total).ToString + "t More", 5000)
+                    If curr_tokens <> 0 Then
+                        DapiSpeak("You Need to Pay " + (curr_tokenbet - curr_tokens).ToString + "t More", 5000)
                     Else
-                        DapiSpeak("You Need to Pay " + (curr_tokenbet - curr_total).ToString + "t", 5000)
+                        DapiSpeak("You Need to Pay " + (curr_tokenbet - curr_tokens).ToString + "t", 5000)
                     End If
 
                     'say message end
@@ -427,10 +425,10 @@ Partial Public Class Form1
 
         Dim num As Integer
         Dim count As Integer
-        Dim paidins As Integer
-        Dim paidouts As Integer
+        Dim PlayersThatBet As Integer
+        Dim PlayersWithTokens As Integer
         Dim loop1 As Integer
-        Dim cig As String
+        Dim speech As String
 
         If ListView1.SelectedIndices.Count > 0 Then
             Button_Delete.Enabled = False
@@ -440,14 +438,14 @@ Partial Public Class Form1
             ' only the bet columns and total bet are zeroed, so the tokens survive.
             If ListView1.Items(num).SubItems(2).Text = "0" Then 'no token - completely removing from listview
                 If MsgBox("Are you sure you want to Delete " & ListView1.Items(num).SubItems(0).Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    cig = ListView1.Items(num).SubItems(0).Text & "'s Bets have been Cleared"
-                    DapiSpeak(cig, 5000)
+                    speech = ListView1.Items(num).SubItems(0).Text & "'s Bets have been Cleared"
+                    DapiSpeak(speech, 5000)
                     ListView1.Items.RemoveAt(num) 'remove from listview
                 End If
             Else
                 If MsgBox("Are you sure you want to Remove " & ListView1.Items(num).SubItems(0).Text & "'s card ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    cig = ListView1.Items(num).SubItems(0).Text & "'s Bets have been Cleared"
-                    DapiSpeak(cig, 5000)
+                    speech = ListView1.Items(num).SubItems(0).Text & "'s Bets have been Cleared"
+                    DapiSpeak(speech, 5000)
                     For count = 3 To ListView1.Columns.Count - 1
                         ListView1.Items(num).SubItems(count).Text = "0" 'reset all points
                     Next
@@ -462,20 +460,20 @@ Partial Public Class Form1
                 StatusBar1.Panels(6).Text = ListView1.Items.Count.ToString
             Else
                 'for token mode
-                paidins = 0
-                paidouts = 0
+                PlayersThatBet = 0
+                PlayersWithTokens = 0
                 For loop1 = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(loop1).SubItems(1).Text <> "0" Then
-                        paidins += 1
+                        PlayersThatBet += 1
                     End If
 
                     If ListView1.Items(loop1).SubItems(2).Text <> "0" Then
-                        paidouts += 1
+                        PlayersWithTokens += 1
                     End If
 
                 Next
-                StatusBar1.Panels(4).Text = paidouts.ToString
-                StatusBar1.Panels(6).Text = paidins.ToString
+                StatusBar1.Panels(4).Text = PlayersWithTokens.ToString
+                StatusBar1.Panels(6).Text = PlayersThatBet.ToString
 
                 StatusBar1.Panels(8).Text = ListView1.Items.Count.ToString
 
@@ -505,9 +503,9 @@ Partial Public Class Form1
             list_start = Now
             ' Free mode reads out only the total bet, while token mode also gives the tokens held.
             If RB_FreeMode.Checked = True Then
-                DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text.ToString, 5000)
+                DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text, 5000)
             Else
-                DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text.ToString + " - Total Tokens = " + ListView1.Items(i).SubItems(2).Text.ToString, 5000)
+                DapiSpeak(ListView1.Items(i).SubItems(0).Text + " - Total Bet = " + ListView1.Items(i).SubItems(1).Text + " - Total Tokens = " + ListView1.Items(i).SubItems(2).Text, 5000)
             End If
             list_now = Now : ts = list_now.Subtract(list_start)
             While (ts.TotalMilliseconds < interval)
