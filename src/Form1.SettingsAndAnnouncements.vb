@@ -224,21 +224,20 @@ Partial Public Class Form1
             ' only the winning bets of the last number are read.
             If Button_NextRound.Enabled = False Or All Then
                 bets_start = Now()
-                Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + "'s Bets are as Follows * "
+                Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text + "'s Bets are as Follows * "
                 DapiSpeak(txt, 5000)
                 bets_now = Now()
                 Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
                     bets_now = Now()
                 Loop
-                Dim AI As Integer = 3
                 Dim Column As Integer
-                For Column = AI To ListView1.Columns.Count - 1
+                For Column = 3 To ListView1.Columns.Count - 1
                     ' A subitem text of "0" means no bet on that spot, so it is not spoken.
                     If ListView1.Items(Index).SubItems.Item(Column).Text <> "0" Then
                         bets_start = Now()
                         ' Subitem columns start at 3 and map to RouletteCode(Column - 2), so
                         ' column 3 reads entry 1; RouletteCode must line up with the list columns.
-                        txt = ListView1.Items(Index).SubItems.Item(Column).Text.ToString + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Column - 2)))
+                        txt = ListView1.Items(Index).SubItems.Item(Column).Text + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Column - 2)))
                         DapiSpeak(txt, 5000)
                         bets_now = Now()
                         Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
@@ -277,14 +276,13 @@ Partial Public Class Form1
                             CodeIndex = CodeIndex + 1
                         Next
                         bets_start = Now()
-                        Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + "'s Winning Bets were as Follows * "
+                        Dim txt As String = " * " + ListView1.Items(Index).SubItems.Item(0).Text + "'s Winning Bets were as Follows * "
                         DapiSpeak(txt, 5000)
                         bets_now = Now()
                         Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
                             bets_now = Now()
                         Loop
-                        Dim AI As Integer = 3
-                        For Pos = AI To ListView1.Columns.Count - 1
+                        For Pos = 3 To ListView1.Columns.Count - 1
                             ' CInt throws on text that is not a number, so every bet column must
                             ' hold a number.
                             Value = CInt(ListView1.Items(Index).SubItems.Item(Pos).Text)
@@ -294,7 +292,7 @@ Partial Public Class Form1
                                 bets_start = Now()
                                 ' The amount spoken is the stake times PayOut for the bet type in
                                 ' RouletteCodeType: a 10 bet with a PayOut of 35 is spoken as 350.
-                                txt = ListView1.Items(Index).SubItems.Item(Pos).Text.ToString + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Pos - 2))) + " - Winning " + (Value * PayOut(CStr(RouletteCodeType.GetValue(Pos - 2)))).ToString()
+                                txt = ListView1.Items(Index).SubItems.Item(Pos).Text + "t bet on - " + ReturnCode(CStr(RouletteCode.GetValue(Pos - 2))) + " - Winning " + (Value * PayOut(CStr(RouletteCodeType.GetValue(Pos - 2)))).ToString()
                                 DapiSpeak(txt, 5000)
                                 bets_now = Now()
                                 Do While bets_now.Subtract(bets_start).TotalMilliseconds < interval
@@ -310,7 +308,7 @@ Partial Public Class Form1
                             bets_now = Now()
                         Loop
                     Else
-                        MsgBox("Error " + ListView1.Items(Index).SubItems.Item(0).Text.ToString + " Did not Win anything this round", MsgBoxStyle.OkOnly)
+                        MsgBox("Error " + ListView1.Items(Index).SubItems.Item(0).Text + " Did not Win anything this round", MsgBoxStyle.OkOnly)
                     End If
                 End If
             End If

@@ -13,9 +13,9 @@ Partial Public Class Form1
         Dim TextBuffer As String
         Dim Pos As Integer
         Dim Amount As Integer
-        Dim brack As Integer
+        Dim phrasepos As Integer
         Dim finish As Integer
-        Dim nl As Integer
+        Dim singularpos As Integer
         ' The form is disabled while the chat is read, so nothing can change the boxes this fills.
         Me.Enabled = False
         RichTextBox1.Clear()
@@ -32,31 +32,31 @@ Partial Public Class Form1
             ' Every matching transfer overwrites the name and amount boxes, so only the last one
             ' in the chat text is left for Add Tokens.
             Do While Pos > 0
-                brack = InStr(Pos, RichTextBox1.Text, "tokens from ")
-                nl = InStr(Pos, RichTextBox1.Text, "token from ")
+                phrasepos = InStr(Pos, RichTextBox1.Text, "tokens from ")
+                singularpos = InStr(Pos, RichTextBox1.Text, "token from ")
                 ' The singular phrase is used when it comes first or when the plural one is
                 ' absent. "tokens from " never contains "token from ", so each match is one form
                 ' only.
-                If nl > 0 And (nl < brack Or brack = 0) Then
-                    brack = nl
+                If singularpos > 0 And (singularpos < phrasepos Or phrasepos = 0) Then
+                    phrasepos = singularpos
                 End If
                 finish = InStr(Pos + 2, RichTextBox1.Text, ControlChars.Lf)
                 If finish = 0 Then finish = RichTextBox1.TextLength + 1
                 ' The phrase must fall before the end of this line. Otherwise it belongs to a
                 ' later chat line and this match is skipped.
-                If brack < finish And brack > 0 Then
-                    Amount = RemoveLetters(Mid(RichTextBox1.Text, Pos, brack - Pos))
+                If phrasepos < finish And phrasepos > 0 Then
+                    Amount = RemoveLetters(Mid(RichTextBox1.Text, Pos, phrasepos - Pos))
                     If Amount > 0 Then
                         If Amount = 1 Then
-                            ' "token from " is 11 characters, so the name starts at brack + 11.
+                            ' "token from " is 11 characters, so the name starts at phrasepos + 11.
                             ' The length stops one character short of the line break, so the
-                            ' character just before it is left out. For example, brack = 100 and
-                            ' finish = 120 takes characters 111 to 118.
-                            TB_TokenAvie.Text = Mid(RichTextBox1.Text, brack + 11, finish - brack - 12)
+                            ' character just before it is left out. For example, phrasepos = 100
+                            ' and finish = 120 takes characters 111 to 118.
+                            TB_TokenAvie.Text = Mid(RichTextBox1.Text, phrasepos + 11, finish - phrasepos - 12)
                         Else
                             ' "tokens from " is 12 characters, one more than the singular, so both
                             ' the start and the length shift by one.
-                            TB_TokenAvie.Text = Mid(RichTextBox1.Text, brack + 12, finish - brack - 13)
+                            TB_TokenAvie.Text = Mid(RichTextBox1.Text, phrasepos + 12, finish - phrasepos - 13)
                         End If
                         NUD_GetTokenAmount.Value = Amount
                     End If
@@ -72,14 +72,10 @@ Partial Public Class Form1
     Private Sub Button_AddTokens_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_AddTokens.Click
         Dim avie As Integer
         Dim value As Integer
-        Dim value2 As Integer
         Dim speech As String
         Dim index As Integer
-        Dim index2 As Integer
         Dim PlayersThatBet As Integer
-        Dim Playerstobet As Integer
-        Dim count As Integer
-        Dim bunk As Integer
+        Dim PlayersWithTokens As Integer
         Button_AddTokens.Enabled = False
         If TB_TokenAvie.Text <> "" And NUD_GetTokenAmount.Value > 0 Then
             avie = AvieIndex(TB_TokenAvie.Text)
@@ -122,7 +118,7 @@ Partial Public Class Form1
             StatusBar1.Panels(6).Text = ListView1.Items.Count.ToString
         Else
             PlayersThatBet = 0
-            Playerstobet = 0
+            PlayersWithTokens = 0
             For avie = 0 To ListView1.Items.Count - 1
                 ' The counts compare the text with "0", so any other text, even if it means zero,
                 ' counts as non-zero.
@@ -130,10 +126,10 @@ Partial Public Class Form1
                     PlayersThatBet = PlayersThatBet + 1
                 End If
                 If ListView1.Items.Item(avie).SubItems(2).Text <> "0" Then
-                    Playerstobet = Playerstobet + 1
+                    PlayersWithTokens = PlayersWithTokens + 1
                 End If
             Next
-            StatusBar1.Panels(4).Text = Playerstobet.ToString
+            StatusBar1.Panels(4).Text = PlayersWithTokens.ToString
             StatusBar1.Panels(6).Text = PlayersThatBet.ToString
             StatusBar1.Panels(8).Text = ListView1.Items.Count.ToString
         End If
@@ -159,11 +155,8 @@ Partial Public Class Form1
         Dim value As Integer
         Dim speech As String
         Dim count As Integer
-        Dim PlayersOnTable As Integer
         Dim PlayersThatBet As Integer
-        Dim Playerstobet As Integer
-        Dim index As Integer
-        Dim index2 As Integer
+        Dim PlayersWithTokens As Integer
         If ListView1.SelectedIndices.Count > 0 Then
             avie = ListView1.SelectedIndices.Item(0)
             value = ListView1.Items.Item(avie).SubItems(2).Text
@@ -191,16 +184,16 @@ Partial Public Class Form1
                 StatusBar1.Panels(6).Text = ListView1.Items.Count.ToString
             Else
                 PlayersThatBet = 0
-                Playerstobet = 0
+                PlayersWithTokens = 0
                 For count = 0 To ListView1.Items.Count - 1
                     If ListView1.Items.Item(count).SubItems(1).Text <> "0" Then
                         PlayersThatBet = PlayersThatBet + 1
                     End If
                     If ListView1.Items.Item(count).SubItems(2).Text <> "0" Then
-                        Playerstobet = Playerstobet + 1
+                        PlayersWithTokens = PlayersWithTokens + 1
                     End If
                 Next
-                StatusBar1.Panels(4).Text = Playerstobet.ToString
+                StatusBar1.Panels(4).Text = PlayersWithTokens.ToString
                 StatusBar1.Panels(6).Text = PlayersThatBet.ToString
                 StatusBar1.Panels(8).Text = ListView1.Items.Count.ToString
             End If
@@ -209,18 +202,17 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
-        Dim avie As Integer
+        Dim column As Integer
         Dim listindex As Integer
         Dim value As Integer
-        Dim index As Integer
         ListBox1.Items.Clear()
         If ListView1.SelectedIndices.Count > 0 Then
             listindex = ListView1.SelectedIndices.Item(0)
             ' Bet columns start at 3 and map to RouletteCode(column - 2), so column 3 is
             ' RouletteCode(1). The columns and the code array must stay in step.
-            For avie = 3 To ListView1.Columns.Count - 1
-                If ListView1.Items.Item(listindex).SubItems(avie).Text <> "0" Then
-                    ListBox1.Items.Add(ListView1.Items.Item(listindex).SubItems(avie).Text.ToString + "t - " + ReturnCode(RouletteCode.GetValue(avie - 2)))   ' List Bets avie is making instead of reading out
+            For column = 3 To ListView1.Columns.Count - 1
+                If ListView1.Items.Item(listindex).SubItems(column).Text <> "0" Then
+                    ListBox1.Items.Add(ListView1.Items.Item(listindex).SubItems(column).Text + "t - " + ReturnCode(RouletteCode.GetValue(column - 2)))   ' List Bets avie is making instead of reading out
                 End If
             Next
             If RB_TokenMode.Checked = True Then
@@ -354,18 +346,11 @@ Partial Public Class Form1
         Dim Avie As Integer
         Dim speech As String
         Dim value As Integer
-        Dim tokenamount As Integer
         Dim somebets As String
-        Dim lastdelimter As Integer
         Dim i As Integer
         Dim winningbets As String()
-        Dim bets As String()
-        Dim winningcount As String
-        Dim currentnumber As Integer
-        Dim currentcode As String
         ' The form stays disabled for the whole listing, because each pause blocks the UI thread.
         Me.Enabled = False
-        Dim somebets2 As String
         Dim msg As String
         Dim generalnumber As Integer
         msg = "Are you Sure you want to List ALL Winning Bets for ALL players ?"
@@ -416,7 +401,7 @@ Partial Public Class Form1
                         Next
                         'List avie Name
                         StartOfSpeak = Now
-                        speech = " * " + ListView1.Items.Item(W).SubItems(0).Text.ToString + "'s Winning Bets were as Follows * "
+                        speech = " * " + ListView1.Items.Item(W).SubItems(0).Text + "'s Winning Bets were as Follows * "
                         DapiSpeak(speech, 5000)
                         ProcessingSpeach = Now
                         TimeDelay = ProcessingSpeach.Subtract(StartOfSpeak)
@@ -432,7 +417,7 @@ Partial Public Class Form1
                             ' type, so a 10t bet with a PayOut of 2 is announced as winning 20.
                             If value <> 0 And Array.IndexOf(winningbets, RouletteCode.GetValue(Avie - 2)) > -1 Then
                                 StartOfSpeak = Now
-                                speech = ListView1.Items.Item(W).SubItems(Avie).Text.ToString + "t bet on - " + ReturnCode(RouletteCode.GetValue(Avie - 2)) + " - Winning " + ((value * PayOut(RouletteCodeType.GetValue(Avie - 2))).ToString)
+                                speech = ListView1.Items.Item(W).SubItems(Avie).Text + "t bet on - " + ReturnCode(RouletteCode.GetValue(Avie - 2)) + " - Winning " + ((value * PayOut(RouletteCodeType.GetValue(Avie - 2))).ToString)
                                 DapiSpeak(speech, 5000)
                                 ProcessingSpeach = Now
                                 TimeDelay = ProcessingSpeach.Subtract(StartOfSpeak)
