@@ -355,7 +355,7 @@ Partial Public Class Form1
     Private Function Manual_add_round()
 
         Dim compare As Integer
-        Dim id As Integer
+        Dim newpoints As Integer
         Dim msg As String
         Dim oldpoints As Integer
         Dim oldscore As String
@@ -369,26 +369,26 @@ Partial Public Class Form1
             ' For an existing name, the entered value is added to the old score. For example, an
             ' old score of 12 and an entry of 5 give 17.
             If compare > -1 Then
-                id = NUD_manualadd.Value
+                newpoints = NUD_manualadd.Value
 
                 oldpoints = myarround2.GetValue(compare)
-                id = id + oldpoints
-                newscore = CStr(id)
+                newpoints = newpoints + oldpoints
+                newscore = CStr(newpoints)
                 oldscore = CStr(oldpoints)
 
                 msg = "This Rounds Points for " & tb_pointsmanual.Text & " have been Manually Changed from " & oldscore & " to " & newscore
 
                 DapiSpeak(msg, 5000)
 
-                myarround2.SetValue(id, compare)
+                myarround2.SetValue(newpoints, compare)
             Else
                 ' A new name takes the first empty slot. If no slot is Nothing, IndexOf returns -1
                 ' and SetValue throws.
                 compare = Array.IndexOf(myarround, Nothing)
                 myarround.SetValue(tb_pointsmanual.Text, compare)
-                id = NUD_manualadd.Value
-                myarround2.SetValue(id, compare)
-                newscore = CStr(id)
+                newpoints = NUD_manualadd.Value
+                myarround2.SetValue(newpoints, compare)
+                newscore = CStr(newpoints)
 
                 msg = tb_pointsmanual.Text & " Has been Manually added to this round with " & newscore & " Points"
 
@@ -402,7 +402,7 @@ Partial Public Class Form1
     Private Function Manual_add_score_day()
 
         Dim compare As Integer
-        Dim id As Integer
+        Dim newpoints As Integer
         Dim msg As String
         Dim oldpoints As Integer
         Dim oldscore As String
@@ -416,24 +416,24 @@ Partial Public Class Form1
             ' Same rule as the round list: add to an existing score, otherwise fill the first
             ' empty slot.
             If compare > -1 Then
-                id = NUD_manualadd.Value
+                newpoints = NUD_manualadd.Value
 
                 oldpoints = myarrday2.GetValue(compare)
-                id = id + oldpoints
-                newscore = CStr(id)
+                newpoints = newpoints + oldpoints
+                newscore = CStr(newpoints)
                 oldscore = CStr(oldpoints)
 
                 msg = "Todays Points for " & tb_pointsmanual.Text & " have been Manually Changed from " & oldscore & " to " & newscore
 
                 DapiSpeak(msg, 5000)
 
-                myarrday2.SetValue(id, compare)
+                myarrday2.SetValue(newpoints, compare)
             Else
                 compare = Array.IndexOf(myarrday, Nothing)
                 myarrday.SetValue(tb_pointsmanual.Text, compare)
-                id = NUD_manualadd.Value
-                myarrday2.SetValue(id, compare)
-                newscore = CStr(id)
+                newpoints = NUD_manualadd.Value
+                myarrday2.SetValue(newpoints, compare)
+                newscore = CStr(newpoints)
 
                 msg = tb_pointsmanual.Text & " Has been Manually added to Today with " & newscore & " Points"
 
@@ -447,7 +447,7 @@ Partial Public Class Form1
     Private Function Manual_add_month()
 
         Dim compare As Integer
-        Dim id As Integer
+        Dim newpoints As Integer
         Dim msg As String
         Dim oldpoints As Integer
         Dim oldscore As String
@@ -461,24 +461,24 @@ Partial Public Class Form1
             ' Same rule as the round list: add to an existing score, otherwise fill the first
             ' empty slot.
             If compare > -1 Then
-                id = NUD_manualadd.Value
+                newpoints = NUD_manualadd.Value
 
                 oldpoints = myarrmonth2.GetValue(compare)
-                id = id + oldpoints
-                newscore = CStr(id)
+                newpoints = newpoints + oldpoints
+                newscore = CStr(newpoints)
                 oldscore = CStr(oldpoints)
 
                 msg = "The Monthly Points for " & tb_pointsmanual.Text & " have been Manually Changed from " & oldscore & " to " & newscore
 
                 DapiSpeak(msg, 5000)
 
-                myarrmonth2.SetValue(id, compare)
+                myarrmonth2.SetValue(newpoints, compare)
             Else
                 compare = Array.IndexOf(myarrmonth, Nothing)
                 myarrmonth.SetValue(tb_pointsmanual.Text, compare)
-                id = NUD_manualadd.Value
-                myarrmonth2.SetValue(id, compare)
-                newscore = CStr(id)
+                newpoints = NUD_manualadd.Value
+                myarrmonth2.SetValue(newpoints, compare)
+                newscore = CStr(newpoints)
 
                 msg = tb_pointsmanual.Text & " Has been Manually added to The Monthly Score with " & newscore & " Points"
 

@@ -309,7 +309,7 @@ Partial Public Class Form1
 
             Dim i As Integer
             Dim iloc As Integer
-            Dim polddays As Integer
+            Dim poldmonths As Integer
             Dim ipoints As Integer
             For i = 0 To myarrday.Length - 1
                 tb_pointsmanual.Clear()
@@ -320,8 +320,8 @@ Partial Public Class Form1
                     ' ############Find out if name is in already, update it and return if it is
                     If iloc > -1 Then
                         ipoints = myarrday2.GetValue(i)
-                        polddays = myarrmonth2.GetValue(iloc)
-                        ipoints = ipoints + polddays
+                        poldmonths = myarrmonth2.GetValue(iloc)
+                        ipoints = ipoints + poldmonths
                         myarrmonth2.SetValue(ipoints, iloc)
                     Else
                         ' #############Add New Player
