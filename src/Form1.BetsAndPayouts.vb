@@ -1,9 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-#Region " Windows Form Designer generated code "
 
     Dim list_start As DateTime
-#End Region
 
     ''' <summary>
     ''' Reads the chat text, adds each valid ESP bet sent since the current round started, then
